@@ -1,0 +1,4 @@
+Partial Public Class PayBreeze
+    Inherits BaseWin
+
+End Class
