@@ -1181,42 +1181,24 @@ Public Class alteviaTaxObject
 
             'calculate the tax based on taxing method
             Select Case sd.TaxRateType
-                ' This path computes the bracket tax on YTD plus current earnings, less the
-                ' bracket tax on YTD alone. That difference is the tax owed on this period's
-                ' earnings. Example: 1,200.00 on the combined amount minus 900.00 on YTD gives
-                ' 300.00.
+                ' As in TaxDefCalc, the first bracket's StartingAmt is the yearly wage base and the
+                ' last bracket's rate applies unless overridden; earnings above the base are not
+                ' taxed.
                 Case pbTaxRateType.FixedByBracket
                     Dim maxAmt As Double = TT.Item(0).StartingAmt
                     Dim ybw As Double = TE + .YearToDateEarnings
-                    Dim tb As alteviaTaxBracket = TT.TaxBracket(ybw)
-                    If Not .YearToDateEarnings = 0 Then
-                        sDesc = String.Format("Calculating tax on earnings of {0:C} plus Y-T-D of {1:C}; {2:C}", TE, .YearToDateEarnings, ybw)
-                        .CalcDesc.Add(sDesc)
+                    If .OverRideRate <> -1 Then flatRate = .OverRideRate Else flatRate = TT.Item(TT.Count - 1).TaxRate
+                    If .YearToDateEarnings >= maxAmt Then
+                        tax = 0
+                        sDesc = String.Format("Y-T-D of {0:C} has reached the wage base of {1:C}; Tax is $0.00", .YearToDateEarnings, maxAmt)
+                    ElseIf ybw > maxAmt Then
+                        tax = System.Math.Round((maxAmt - .YearToDateEarnings) * flatRate, 2, MidpointRounding.AwayFromZero)
+                        sDesc = String.Format("Tax: {0}% of {1:C}, the wage base of {2:C} less Y-T-D of {3:C}, is {4:C}", (flatRate * 100).ToString(), maxAmt - .YearToDateEarnings, maxAmt, .YearToDateEarnings, tax)
+                    Else
+                        tax = System.Math.Round(TE * flatRate, 2, MidpointRounding.AwayFromZero)
+                        sDesc = String.Format("Tax: {0}% of {1:C} is {2:C}", (flatRate * 100).ToString(), TE, tax)
                     End If
-
-                    tax = System.Math.Round(tb.BaseTax + ((ybw - tb.StartingAmt) * tb.TaxRate), 2, MidpointRounding.AwayFromZero)
-                    ' A bracket that starts at 0 is worded as a plain percentage, since its
-                    ' base tax and floor add nothing.
-                    If tb.StartingAmt = 0 Then sDesc = String.Format("Tax: {0}% of {1:C} is {2:C}", (tb.TaxRate * 100).ToString(), ybw, tax) Else _
-                        sDesc = String.Format("Tax on {4:C}: {0:C} plus {1}% of amount over {2:C} is {3:C}", tb.BaseTax, (tb.TaxRate * 100).ToString(), tb.StartingAmt, tax, ybw)
                     .CalcDesc.Add(sDesc)
-
-                    '---compute the tax on Y-T-D alone and subtract it
-                    If Not .YearToDateEarnings = 0 Then
-                        ybw = .YearToDateEarnings
-                        sDesc = String.Format("Calculating tax on Y-T-D of {0:C}", ybw)
-                        .CalcDesc.Add(sDesc)
-
-                        tb = TT.TaxBracket(ybw)
-                        Dim ytdTax As Double = System.Math.Round(tb.BaseTax + ((ybw - tb.StartingAmt) * tb.TaxRate), 2, MidpointRounding.AwayFromZero)
-                        If tb.StartingAmt = 0 Then sDesc = String.Format("Tax on Y-T-D: {0}% of {1:C} is {2:C}", (tb.TaxRate * 100).ToString(), ybw, ytdTax) Else _
-                            sDesc = String.Format("Tax on Y-T-D: {0:C} plus {1}% of amount over {2:C} is {3:C}", tb.BaseTax, (tb.TaxRate * 100).ToString(), tb.StartingAmt, ytdTax)
-                        .CalcDesc.Add(sDesc)
-
-                        PrevAmt = tax : tax -= ytdTax
-                        sDesc = String.Format("Tax: {0:C} minus {1:C} is {2:C}", PrevAmt, ytdTax, tax)
-                        .CalcDesc.Add(sDesc)
-                    End If
 
                 Case pbTaxRateType.Flat
                     'flat tax at the rate of the first bracket unless overridden

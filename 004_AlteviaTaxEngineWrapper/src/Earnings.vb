@@ -44,9 +44,9 @@ Partial Friend Class alteviaEarningsWrapper
 		mEarnings.mParent = Me
 		mPreTaxPlans.mParent = Me
 		' Change the names of these plans to the names in out database.
-		Names(pbPreTaxType.Cafeteria) = "125 Plan"
+		Names(pbPreTaxType.Plan125) = "125 Plan"
 		Names(pbPreTaxType.Plan401k) = "401(k) Plan"
-		Names(pbPreTaxType.HSAPlan) = "HSA Plan"
+		Names(pbPreTaxType.PlanHSA) = "HSA Plan"
 		Names(pbPreTaxType.DP_HSA) = "DP - HSA Plan"
 		Names(pbPreTaxType.DP_CaftPlan) = "DP - 125 Plan"
 
@@ -439,7 +439,7 @@ Partial Friend Class alteviaEarningsWrapper
 			Return mEarnings.StateFlatRateTax
 		End If
 	End Function
-	Public Function GetFlatTax(ByVal ObjId As pbTaxObjId, ByVal Desc As List(Of String)) As Double
+	Public Function GetFlatTax(ByVal ObjId As pbTaxObjId, ByVal Desc As List(Of String)) As Double Implements pbInterfaces.IEarningsWrapper.GetFlatTax
 		Dim el As alteviaEarningsLine
 		Dim Tot As Double
 		Dim s As String

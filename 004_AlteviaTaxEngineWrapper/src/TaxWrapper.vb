@@ -94,7 +94,7 @@ Partial Public Class TaxWrapper
         Try
             mCatalog = New TaxCatalog.Catalog(TheYear, Region, demo)
         Catch ex As Exception
-            Throw New Exception("Catalog could not be created for " & TheYear.ToString & ": " & ex.Message)
+            Throw New ApplicationException("Catalog could not be created for " & TheYear.ToString & ": " & ex.Message)
         End Try
         ' For a past year both dates are 31 December of that year, so selection uses the tables in
         ' force at year end; otherwise today's date is used.
@@ -519,6 +519,27 @@ Partial Public Class TaxWrapper
     End Property
 #End Region
 #Region " Calc functions "
+    ''' <summary>
+    ''' Calculates the earnings, then the federal and the state object, and grosses up while net
+    ''' pay is locked. Does nothing while Loading is set.
+    ''' </summary>
+    Public Sub Calculate()
+        If Loading Then Exit Sub
+        mEarningsWrapper.Calculate()
+        mFedTaxObj.EarningsWrapper = mEarningsWrapper
+        mFedTaxObj.DescribeCalc = mDescribeCalc
+        mFedTaxObj.Calculate()
+        If mStateTaxObj.FedTaxAmtsNeeded Then
+            DirectCast(mStateTaxObj, TaxObjects.alteviaTaxObject).FedTaxObj = DirectCast(mFedTaxObj, TaxObjects.alteviaTaxObject)
+        End If
+        CalculateStateOnly()
+        If mNetPayLocked AndAlso Not mDoingGrossup Then
+            GrossUp()
+        ElseIf Not mDoingGrossup Then
+            RaiseEvent CalcCompleted()
+        End If
+    End Sub
+
     ''' <summary>
     ''' Calculates only the state object and does nothing while Loading is set. The earnings wrapper
     ''' and describe flag are handed over first because the calculation runs on them.

@@ -2,10 +2,8 @@ Option Compare Text
 
 Imports System.Runtime.InteropServices
 
-Imports altevia = Altevia.TaxEngine
 Imports pb = Altevia.TaxEngine.pbInterfaces
 Imports tx = Altevia.TaxEngine.TaxObjects
-Imports gpic = Altevia.TaxEngine.TaxCatalog.alteviaCatalog
 
 #Region " alteviaEarningsLine"
 #Region " alteviaEarningsLine"
@@ -174,7 +172,7 @@ Friend Class alteviaEarningsLine
    End Property
    Friend Sub Clear()
       Amount = 0
-      Reset()
+      ResetFlags()
    End Sub
    Private Sub ExcludeOne(ByVal ExcludeType As pb.pbExclude) Implements pb.IEarningsLine.ExcludeOne
       If (mExcludeFlag And Flags(CInt(ExcludeType))) = 0 Then

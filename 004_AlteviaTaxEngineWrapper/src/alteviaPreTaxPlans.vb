@@ -9,7 +9,7 @@ Partial Friend Class alteviaPreTaxPlans
     ''' </summary>
     Private mPlanAmounts(5) As Double
     Private mPlans As New List(Of alteviaPreTaxPlan)
-    Friend Default Property ContributionAmount(ByVal Index As pbInterfaces.pbPreTaxType) As Double Implements pbInterfaces.IPreTaxPlans.Item
+    Friend Property ContributionAmount(ByVal Index As pbInterfaces.pbPreTaxType) As Double
         Get
             Return mPlanAmounts(Index)
         End Get
@@ -52,7 +52,7 @@ Partial Friend Class alteviaPreTaxPlans
         Return mPlans.IndexOf(Plan)
     End Function
 
-    Friend ReadOnly Property Item(ByVal Index As Integer) As pbInterfaces.IPreTaxPlan
+    Friend Default ReadOnly Property Item(ByVal Index As Integer) As pbInterfaces.IPreTaxPlan Implements pbInterfaces.IPreTaxPlans.Item
         Get
             Return mPlans(Index)
         End Get
@@ -79,7 +79,7 @@ Partial Friend Class alteviaPreTaxPlans
         End Get
     End Property
 
-    Public Sub RemovePlan(ByVal Plan As pbInterfaces.IPreTaxPlan)
+    Public Sub RemovePlan(ByVal Plan As pbInterfaces.IPreTaxPlan) Implements pbInterfaces.IPreTaxPlans.RemovePlan
         If Plan.FixedAmt <> 0 Then
             Plan.FixedAmt = 0
         End If

@@ -16,7 +16,7 @@ Partial Friend Class EarnOpt
     ''' Live engine line for the same earnings line. It can be Nothing. Handlers then update only
     ''' the row and skip Calculate.
     ''' </summary>
-    Private mCurrentEngineEarnLine As TaxEngine.pbInterfaces2.IEarningsLine
+    Private mCurrentEngineEarnLine As TaxEngine.pbInterfaces.IEarningsLine
 
     Friend Sub New()
 
@@ -241,9 +241,9 @@ Partial Friend Class EarnOpt
             If Ex401kCheckBox.Checked Then
                 ' Exclude adds this one category to the engine line and IncludeOne removes it,
                 ' leaving other exclusions unchanged.
-                mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces2.pbExclude.X401K)
+                mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces.pbExclude.X401K)
             Else
-                mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces2.pbExclude.X401K)
+                mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces.pbExclude.X401K)
             End If
             gEngine.Calculate()
         End If
@@ -254,9 +254,9 @@ Partial Friend Class EarnOpt
         mCurrentDataRow.X401KCatchUp = Ex401CatchupCheckBox.Checked
         If Not mCurrentEngineEarnLine Is Nothing Then
             If Ex401CatchupCheckBox.Checked Then
-                mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces2.pbExclude.X401KCatchUp)
+                mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces.pbExclude.X401KCatchUp)
             Else
-                mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces2.pbExclude.X401KCatchUp)
+                mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces.pbExclude.X401KCatchUp)
             End If
             gEngine.Calculate()
         End If
@@ -267,9 +267,9 @@ Partial Friend Class EarnOpt
         mCurrentDataRow.X125 = Ex125CheckBox.Checked
         If Not mCurrentEngineEarnLine Is Nothing Then
             If Ex125CheckBox.Checked Then
-                mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces2.pbExclude.X125)
+                mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces.pbExclude.X125)
             Else
-                mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces2.pbExclude.X125)
+                mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces.pbExclude.X125)
             End If
             gEngine.Calculate()
         End If
@@ -280,9 +280,9 @@ Partial Friend Class EarnOpt
         mCurrentDataRow.XHSA = ExHSACheckBox.Checked
         If Not mCurrentEngineEarnLine Is Nothing Then
             If ExHSACheckBox.Checked Then
-                mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces2.pbExclude.XHSA)
+                mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces.pbExclude.XHSA)
             Else
-                mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces2.pbExclude.XHSA)
+                mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces.pbExclude.XHSA)
             End If
             gEngine.Calculate()
         End If
@@ -293,9 +293,9 @@ Partial Friend Class EarnOpt
         mCurrentDataRow.XCalcDed1 = ExCalc1CheckBox.Checked
         If Not mCurrentEngineEarnLine Is Nothing Then
             If ExCalc1CheckBox.Checked Then
-                mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces2.pbExclude.XCalcDed1)
+                mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces.pbExclude.XCalcDed1)
             Else
-                mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces2.pbExclude.XCalcDed1)
+                mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces.pbExclude.XCalcDed1)
             End If
             gEngine.Calculate()
         End If
@@ -306,9 +306,9 @@ Partial Friend Class EarnOpt
         mCurrentDataRow.XCalcDed2 = ExCalc2CheckBox.Checked
         If Not mCurrentEngineEarnLine Is Nothing Then
             If ExCalc2CheckBox.Checked Then
-                mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces2.pbExclude.XCalcDed2)
+                mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces.pbExclude.XCalcDed2)
             Else
-                mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces2.pbExclude.XCalcDed2)
+                mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces.pbExclude.XCalcDed2)
             End If
             gEngine.Calculate()
         End If
@@ -417,9 +417,9 @@ Partial Friend Class EarnOpt
                 End If
                 If Not mCurrentEngineEarnLine Is Nothing Then
                     If mCurrentDataRow.FedXWH Then
-                        mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces2.pbExclude.FedXWH)
+                        mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces.pbExclude.FedXWH)
                     Else
-                        mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces2.pbExclude.FedXWH)
+                        mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces.pbExclude.FedXWH)
                     End If
                 End If
             Case 1
@@ -430,9 +430,9 @@ Partial Friend Class EarnOpt
                 End If
                 If Not mCurrentEngineEarnLine Is Nothing Then
                     If mCurrentDataRow.FedXSocSec Then
-                        mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces2.pbExclude.FedXSocSec)
+                        mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces.pbExclude.FedXSocSec)
                     Else
-                        mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces2.pbExclude.FedXSocSec)
+                        mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces.pbExclude.FedXSocSec)
                     End If
                 End If
             Case 2
@@ -443,9 +443,9 @@ Partial Friend Class EarnOpt
                 End If
                 If Not mCurrentEngineEarnLine Is Nothing Then
                     If mCurrentDataRow.FedXMediCare Then
-                        mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces2.pbExclude.FedXMediCare)
+                        mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces.pbExclude.FedXMediCare)
                     Else
-                        mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces2.pbExclude.FedXMediCare)
+                        mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces.pbExclude.FedXMediCare)
                     End If
                 End If
         End Select
@@ -551,9 +551,9 @@ Partial Friend Class EarnOpt
                 End If
                 If Not mCurrentEngineEarnLine Is Nothing Then
                     If mCurrentDataRow.StateXWH Then
-                        mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces2.pbExclude.StateXWH)
+                        mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces.pbExclude.StateXWH)
                     Else
-                        mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces2.pbExclude.StateXWH)
+                        mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces.pbExclude.StateXWH)
                     End If
                 End If
             Case 1
@@ -564,9 +564,9 @@ Partial Friend Class EarnOpt
                 End If
                 If Not mCurrentEngineEarnLine Is Nothing Then
                     If mCurrentDataRow.StateXOther1 Then
-                        mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces2.pbExclude.StateXOther1)
+                        mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces.pbExclude.StateXOther1)
                     Else
-                        mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces2.pbExclude.StateXOther1)
+                        mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces.pbExclude.StateXOther1)
                     End If
                 End If
             Case 2
@@ -577,9 +577,9 @@ Partial Friend Class EarnOpt
                 End If
                 If Not mCurrentEngineEarnLine Is Nothing Then
                     If mCurrentDataRow.StateXOther2 Then
-                        mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces2.pbExclude.StateXOther2)
+                        mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces.pbExclude.StateXOther2)
                     Else
-                        mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces2.pbExclude.StateXOther2)
+                        mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces.pbExclude.StateXOther2)
                     End If
                 End If
             Case 3
@@ -590,9 +590,9 @@ Partial Friend Class EarnOpt
                 End If
                 If Not mCurrentEngineEarnLine Is Nothing Then
                     If mCurrentDataRow.StateXOther3 Then
-                        mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces2.pbExclude.StateXOther3)
+                        mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces.pbExclude.StateXOther3)
                     Else
-                        mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces2.pbExclude.StateXOther3)
+                        mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces.pbExclude.StateXOther3)
                     End If
                 End If
             Case 4
@@ -603,9 +603,9 @@ Partial Friend Class EarnOpt
                 End If
                 If Not mCurrentEngineEarnLine Is Nothing Then
                     If mCurrentDataRow.StateXOther4 Then
-                        mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces2.pbExclude.StateXOther4)
+                        mCurrentEngineEarnLine.Exclude(TaxEngine.pbInterfaces.pbExclude.StateXOther4)
                     Else
-                        mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces2.pbExclude.StateXOther4)
+                        mCurrentEngineEarnLine.IncludeOne(TaxEngine.pbInterfaces.pbExclude.StateXOther4)
                     End If
                 End If
         End Select

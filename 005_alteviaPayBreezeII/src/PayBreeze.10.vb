@@ -2,12 +2,11 @@ Option Compare Text
 
 Imports Microsoft.Win32
 Imports Altevia.TaxEngine
-Imports Altevia.TaxEngine.Wrapper2
+Imports Altevia.TaxEngine.Wrapper
 Imports System.IO
 Imports altevia.PayBreezeII.pbGlobal
 Imports altevia.PayBreezeII.PayeeType
 Imports altevia.StateConstants
-Imports Altevia.TaxEngine.pbInterfaces2.pbOtherPeriodUnits
 Imports System.Text
 
 Partial Public Class PayBreeze
@@ -60,7 +59,7 @@ Partial Public Class PayBreeze
         values = "2" & delim & gPayee.SSN & delim
         ' Plans with a zero amount are skipped. LoadData fills plan rows in file order, so a
         ' plan's row on reload depends only on the nonzero plans before it.
-        For Each preTaxPlan As pbInterfaces2.IPreTaxPlan In gEngine.PreTaxPlans
+        For Each preTaxPlan As pbInterfaces.IPreTaxPlan In gEngine.PreTaxPlans
             If preTaxPlan.Amount <> 0 Then
                 sb.Append(values & Format(preTaxPlan.Amount, fmtAmt) & delim & preTaxPlan.Description & delim & pbPreTaxPlan.Names(preTaxPlan.Type) & delim & preTaxPlan.Rate.ToString)
                 PrintLine(mOutFileNum, sb.ToString)
@@ -86,8 +85,8 @@ Partial Public Class PayBreeze
         ' "XX" fills the state column so that federal and state lines share a layout: tax short
         ' name at index 3, then description/value prompt pairs from index 5.
         values = "4" & delim & gPayee.SSN & delim & "XX" & delim
-        Dim tax As pbInterfaces2.ITax
-        Dim taxes As pbInterfaces2.ITaxes = gEngine.FedTaxObj.EmployeeTaxes
+        Dim tax As pbInterfaces.ITax
+        Dim taxes As pbInterfaces.ITaxes = gEngine.FedTaxObj.EmployeeTaxes
         For taxCtr As Integer = 0 To taxes.Count() - 1
             tax = taxes(taxCtr)
             sb.Append(values & tax.TaxDescription.ShortName & delim & Format(tax.Tax, fmtAmt))
@@ -105,7 +104,7 @@ Partial Public Class PayBreeze
             sb.Remove(0, sb.Length)
         Next
 
-        Dim sttaxes As pbInterfaces2.ITaxes
+        Dim sttaxes As pbInterfaces.ITaxes
         values = "5" & delim & gPayee.SSN & delim & pbGlobal.GetStAbr(gEngine.StateTaxObj.TaxObjId)
         sttaxes = gEngine.StateTaxObj.EmployeeTaxes
         ' A line with the state abbreviation is written even when there are no state taxes, so the
@@ -269,7 +268,7 @@ Partial Public Class PayBreeze
 
                         periodSelected = Array.IndexOf(mEngine.PayPeriodMgr.PeriodNames, arr(11))
                         If periodSelected = -1 Then
-                            Dim so() As String, um As Double, unit As pbInterfaces2.pbOtherPeriodUnits
+                            Dim so() As String, um As Double, unit As pbInterfaces.pbOtherPeriodUnits
                             ' A non-standard period is split into a count and a unit. "2 Weeks"
                             ' gives um = 2 and unit Week; if the first word is not numeric, the
                             ' count stays 1. The new period is then added to the combo box and
@@ -278,9 +277,9 @@ Partial Public Class PayBreeze
                             um = 1
                             If IsNumeric(so(0)) Then um = Val(so(0))
                             Select Case so(1)
-                                Case "Day", "Days" : unit = pbInterfaces2.pbOtherPeriodUnits.Day
-                                Case "Week", "Weeks" : unit = pbInterfaces2.pbOtherPeriodUnits.Week
-                                Case "Month", "Months" : unit = pbInterfaces2.pbOtherPeriodUnits.Month
+                                Case "Day", "Days" : unit = pbInterfaces.pbOtherPeriodUnits.Day
+                                Case "Week", "Weeks" : unit = pbInterfaces.pbOtherPeriodUnits.Week
+                                Case "Month", "Months" : unit = pbInterfaces.pbOtherPeriodUnits.Month
                             End Select
                             mEngine.PayPeriodMgr.SetOtherPeriod(um, unit)
                             PeriodComboBox.Items.Add(mEngine.PayPeriodMgr.ToString)
@@ -318,7 +317,7 @@ Partial Public Class PayBreeze
                         earnLinesLoaded += 1
 
                     Case "4" 'Federal Tax plans
-                        Dim tax As pbInterfaces2.ITax, taxes As pbInterfaces2.ITaxes = gEngine.FedTaxObj.EmployeeTaxes
+                        Dim tax As pbInterfaces.ITax, taxes As pbInterfaces.ITaxes = gEngine.FedTaxObj.EmployeeTaxes
                         For taxCtr As Integer = 0 To taxes.Count() - 1
                             tax = taxes(taxCtr)
                             If tax.TaxDescription.ShortName = arr(3) Then
@@ -349,7 +348,7 @@ Partial Public Class PayBreeze
                             prevSt = arr(2)
                             If gValidStates.ContainsKey(prevSt) Then StateComboBox.SelectedIndex = StateComboBox.FindString(gValidStates(prevSt).Name)
                         End If
-                        Dim tax As pbInterfaces2.ITax, taxes As pbInterfaces2.ITaxes = gEngine.StateTaxObj.EmployeeTaxes
+                        Dim tax As pbInterfaces.ITax, taxes As pbInterfaces.ITaxes = gEngine.StateTaxObj.EmployeeTaxes
                         For taxCtr As Integer = 0 To taxes.Count() - 1
                             tax = taxes(taxCtr)
                             If tax.TaxDescription.ShortName = arr(3) Then

@@ -3,7 +3,7 @@ Option Compare Text
 Imports altevia.Edit.Keyboard
 Imports System.IO
 Imports Altevia.PayBreezeII.UserDataClasses
-Imports Altevia.TaxEngine.pbInterfaces2
+Imports Altevia.TaxEngine.pbInterfaces
 Imports altevia
 
 
@@ -11,7 +11,7 @@ Partial Public Class PayBreeze
     Inherits BaseWin
 
 #Region " Private Variables "
-    Private WithEvents mEngine As Altevia.TaxEngine.Wrapper2.TaxWrapper
+    Private WithEvents mEngine As Altevia.TaxEngine.Wrapper.TaxWrapper
     Private mSelectedIndex As Integer = 0
 
     Private mEngineBindingSource As New BindingSource
@@ -226,11 +226,11 @@ Partial Public Class PayBreeze
 
             ' An output mode outside these three leaves the menu text as it was.
             Select Case .OutputMode
-                Case EMP.Statement_Only
+                Case pbGlobal.OutputOptions.pbPrinterOnly
                     Me.EarningsStatementToolStripMenuItem.Text = "Earnings Statement"
-                Case EMP.File_Only
+                Case pbGlobal.OutputOptions.pbFileOnly
                     Me.EarningsStatementToolStripMenuItem.Text = "File"
-                Case EMP.FileAndStmt
+                Case pbGlobal.OutputOptions.pbBoth
                     Me.EarningsStatementToolStripMenuItem.Text = "Earnings Statement/File"
             End Select
             ' The print menu item always mirrors the earnings statement item's text.

@@ -1,9 +1,9 @@
 Option Compare Text
 
 Imports System.IO
-Imports altevia.TaxEngine.Wrapper2
+Imports altevia.TaxEngine.Wrapper
 Imports altevia.PBSupport
-Imports altevia.TaxEngine.pbInterfaces2
+Imports altevia.TaxEngine.pbInterfaces
 Imports altevia.PayBreezeII.PayBreeze.ViewType
 
 Partial Public Class PayBreeze
@@ -369,7 +369,7 @@ Partial Public Class PayBreeze
         mLockableControl = Nothing
     End Sub
     Private Sub OnDisplayResults(ByVal TheResults As String())
-        Dim R As New ResultsViewer(TheResults)
+        Dim R As New TaxTableViewer(TheResults)
         ' Results are shown modally, while tax tables open modeless, so several can stay open.
         R.ShowDialog()
     End Sub
@@ -529,16 +529,16 @@ Partial Public Class PayBreeze
         My.MySettings.Default.FileMode = CInt(OutputSetting.FileMode)
         My.MySettings.Default.CopyCount = CInt(OutputSetting.CopiesNumericUpDown.Value)
         Select Case OutputSetting.OutPutMode
-            Case pbGlobal.OutputOptions.Print
+            Case pbGlobal.OutputOptions.pbPrinterOnly
                 EarningsStatementToolStripMenuItem.Text = "Earnings Statement"
                 ' Zero means no output file is open, so the file is closed only when one exists.
                 If mOutFileNum <> 0 Then
                     FileClose(mOutFileNum)
                     mOutFileNum = 0
                 End If
-            Case pbGlobal.OutputOptions.File
+            Case pbGlobal.OutputOptions.pbFileOnly
                 EarningsStatementToolStripMenuItem.Text = "File"
-            Case pbGlobal.OutputOptions.Both
+            Case pbGlobal.OutputOptions.pbBoth
                 EarningsStatementToolStripMenuItem.Text = "Earnings Statement/File"
         End Select
         ' Both menu items always show the same text.

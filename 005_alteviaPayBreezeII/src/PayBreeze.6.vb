@@ -4,8 +4,8 @@ Imports System.Xml.Serialization
 Imports System.ComponentModel
 Imports altevia.PayBreezeII.pbGlobal
 
-Imports Altevia.TaxEngine.pbInterfaces2
-Imports Altevia.TaxEngine.Wrapper2
+Imports Altevia.TaxEngine.pbInterfaces
+Imports Altevia.TaxEngine.Wrapper
 Imports System.Diagnostics
 
 
@@ -388,7 +388,7 @@ Partial Public Class PayBreeze
         Dim PromptText As String = "Enter YTD wages if they are approaching "
         ' The prompt shows the lower of the federal SS wage limit and the state limit. For
         ' example, limits of 100,000 and 7,000 give "$7,000.00".
-        Dim Prompt As Double = gEngine.FedTaxObj.FedSSMaxWages
+        Dim Prompt As Double = DirectCast(gEngine.FedTaxObj, IFedTaxObj).FedSSMaxWages
         Prompt = Math.Min(Prompt, gEngine.StateMax)
         PromptText &= Format(Prompt, "C")
         SetPrompt(PromptText)
@@ -616,9 +616,9 @@ Partial Public Class PayBreeze
     End Sub
 
     Private Sub CatalogButton_FontChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CatalogButton.FontChanged
-        ' An underlined copy of the new font is applied each time the font changes, so the button
+        ' An underlined copy of a new font that lacks the underline is applied, so the button
         ' stays underlined.
-        DirectCast(sender, Button).Font = New Drawing.Font(DirectCast(sender, Button).Font, FontStyle.Underline)
+        If Not DirectCast(sender, Button).Font.Underline Then DirectCast(sender, Button).Font = New Drawing.Font(DirectCast(sender, Button).Font, FontStyle.Underline)
     End Sub
 
     Private Sub NoStateWHLabel_FontChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoStateWHLabel.FontChanged
@@ -626,7 +626,7 @@ Partial Public Class PayBreeze
             ' The label uses the form font at 1.8 times its size. For example, 8.25 pt becomes
             ' 14.85 pt, whatever font the label was given.
             Dim largerFont As Drawing.Font = New Drawing.Font(.FontFamily.Name, CSng(.Size * 1.8), .Style)
-            NoStateWHLabel.Font = largerFont
+            If Not largerFont.Equals(NoStateWHLabel.Font) Then NoStateWHLabel.Font = largerFont
         End With
     End Sub
 

@@ -1,6 +1,6 @@
 Option Compare Text
-Imports Altevia.TaxEngine.Wrapper2
-Imports Altevia.TaxEngine.pbInterfaces2
+Imports Altevia.TaxEngine.Wrapper
+Imports Altevia.TaxEngine.pbInterfaces
 
 Partial Public Class PayBreeze
     Inherits BaseWin
@@ -329,8 +329,8 @@ Partial Public Class PayBreeze
         PrintToolStripSplitButton.ButtonClick, PrintToolStripMenuItem.Click,
         EarningsStatementToolStripMenuItem.Click
         ' A mode that is neither toScreen nor toFile both writes the file and prints.
-        If My.Settings.OutputMode <> pbGlobal.OutputMode.toScreen Then FilePut()
-        If My.Settings.OutputMode <> pbGlobal.OutputMode.toFile Then
+        If My.Settings.OutputMode <> pbGlobal.OutputOptions.pbPrinterOnly Then FilePut()
+        If My.Settings.OutputMode <> pbGlobal.OutputOptions.pbFileOnly Then
             If My.Settings.PrinterName <> "" Then EarnStatementPrintDocument.PrinterSettings.PrinterName = My.Settings.PrinterName
             EarnStatementPrintDocument.Print()
             ' The form is reset only after a printed statement, never after a file-only write.

@@ -24,7 +24,7 @@ Imports AlteviaUserSupport
 Imports altevia.pbGlobal
 Imports altevia.database
 Imports ChkFlow = altevia.PayBreezeChkFlowLayerTypes
-Imports Altevia.TaxEngine.pbInterfaces2
+Imports Altevia.TaxEngine.pbInterfaces
 
 Partial Public Class PayBreeze
   Inherits BaseWin
@@ -214,7 +214,7 @@ Partial Public Class PayBreeze
       For pti As Integer = 0 To pta.Count - 1
         If pta.Item(pti).Amount = 0D Then Continue For
         Dim pt As IPreTaxPlan = pta.Item(pti)
-        If pt.Type = pbPreTaxType.Medical OrElse pt.Type = pbPreTaxType.Retirement Then Continue For
+        If pt.Type = pbPreTaxType.Plan125 OrElse pt.Type = pbPreTaxType.Plan401k Then Continue For
 
         Amount += pt.Amount
         line = pt.Description & "(" & pt.Type.ToString & ")"
@@ -237,7 +237,7 @@ Partial Public Class PayBreeze
       For pti As Integer = 0 To pta.Count - 1
         If pta.Item(pti).Amount = 0D Then Continue For
         Dim pt As IPreTaxPlan = pta.Item(pti)
-        If pt.Type = pbPreTaxType.Medical OrElse pt.Type = pbPreTaxType.Retirement Then
+        If pt.Type = pbPreTaxType.Plan125 OrElse pt.Type = pbPreTaxType.Plan401k Then
           Amount += pt.Amount
           line = pt.Description & "(" & pt.Type.ToString & ")"
           ' Print NOW at the current font from the current point

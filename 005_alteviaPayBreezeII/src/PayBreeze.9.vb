@@ -1,7 +1,7 @@
 Option Compare Text
 
 Imports Altevia.TaxEngine
-Imports Altevia.TaxEngine.pbInterfaces2
+Imports Altevia.TaxEngine.pbInterfaces
 Imports altevia.PayBreezeII.pbGlobal
 
 Partial Public Class PayBreeze
@@ -105,9 +105,9 @@ Partial Public Class PayBreeze
                 Next
                 line = "Total Earnings:"
                 g.DrawString(line, fBold, Brushes.Black, MaxX - g.MeasureString(line, fBold).Width, y)
-                Dim rect As New RectangleF(AmtX, y, AmtWd, lineH)
+                Dim rectTotal As New RectangleF(AmtX, y, AmtWd, lineH)
                 line = String.Format("{0:C}*", Total)
-                g.DrawString(line, f, Brushes.Black, rect, fmt)
+                g.DrawString(line, f, Brushes.Black, rectTotal, fmt)
         End Select
         y += lineH
         ' Deductions holds the running net pay. It starts at gross earnings, and each later
@@ -128,7 +128,7 @@ Partial Public Class PayBreeze
             y += lineH
         End If
         For Each ded As Summary.PreTaxAmts In gSummary.PreTaxList
-            If ded.Type <> pbPreTaxType.Other_Match And ded.Type <> pbPreTaxType.Other_PreTaxAddBack Then
+            If ded.Type <> pbPreTaxType.DP_HSA And ded.Type <> pbPreTaxType.DP_CaftPlan Then
                 EarnCount += 1
                 Total += ded.Amt
                 line = ded.Desc + "(" + ded.Type.ToString + ")"
@@ -149,7 +149,7 @@ Partial Public Class PayBreeze
         ' loop conditions are complements, so every item prints once and EarnCount ends equal to
         ' PreTaxList.Count. The single-item asterisk test depends on that.
         For Each ded As Summary.PreTaxAmts In gSummary.PreTaxList
-            If ded.Type = pbPreTaxType.Other_Match Or ded.Type = pbPreTaxType.Other_PreTaxAddBack Then
+            If ded.Type = pbPreTaxType.DP_HSA Or ded.Type = pbPreTaxType.DP_CaftPlan Then
                 EarnCount += 1
                 Total += ded.Amt
                 line = ded.Desc + "(" + ded.Type.ToString + ")"
@@ -188,7 +188,7 @@ Partial Public Class PayBreeze
         ' The first control in each flow panel must be a pbPickListSelector with a status
         ' selected.
         Dim cbo As pbPickListSelector = FedFlowLayoutPanel.Controls(0)
-        Dim Status As String = DirectCast(cbo.StatusComboBox.SelectedItem, pbInterfaces2.ICodeDescPair).Desc
+        Dim Status As String = DirectCast(cbo.StatusComboBox.SelectedItem, pbInterfaces.ICodeDescPair).Desc
         line = "Status: " & Status
         g.DrawString(line, f, Brushes.Black, lm, y)
         line = "Withholding"
@@ -213,9 +213,9 @@ Partial Public Class PayBreeze
         ' with the first tax listed below, on the opposite side.
         g.DrawString(line, f, Brushes.Black, lm, y)
         For Each tax As Summary.Amts In gSummary.FedTaxes
-            If tax.Type = pbInterfaces2.pbTaxType.Wage Then
+            If tax.Type = pbInterfaces.pbTaxType.Wage Then
                 Continue For
-            ElseIf tax.Type = pbInterfaces2.pbTaxType.CR_ Then
+            ElseIf tax.Type = pbInterfaces.pbTaxType.CR_ Then
                 If tax.Amt = 0 Then Continue For
                 Total -= tax.Amt
             Else : Total += tax.Amt
@@ -241,13 +241,13 @@ Partial Public Class PayBreeze
         line = String.Format("{0:C}*", Total)
         g.DrawString(line, f, Brushes.Black, rect2, fmt)
         y += lineH
-        Dim TObjInfo As pbInterfaces2.ITaxObjInfo
+        Dim TObjInfo As pbInterfaces.ITaxObjInfo
         ' A TaxObjId of 0 leaves out the state section, so the running Total stays at the federal
         ' amount.
         If gEngine.StateTaxObj.TaxObjId = 0 Then
             'NEVER PRINT State ZONE
         Else
-            TObjInfo = DirectCast(StateComboBox.SelectedItem, pbInterfaces2.ITaxObjInfo)
+            TObjInfo = DirectCast(StateComboBox.SelectedItem, pbInterfaces.ITaxObjInfo)
             If gSummary.StateTaxes.Count = 0 Then
                 line = TObjInfo.Name & "-" & "*No Employee Taxes"
             Else
@@ -265,7 +265,7 @@ Partial Public Class PayBreeze
             If Not gEngine.StateTaxObj.HasWHTax Then
             Else
                 cbo = DirectCast(StateFlowLayoutPanel.Controls(0), pbPickListSelector)
-                Status = DirectCast(cbo.StatusComboBox.SelectedItem, pbInterfaces2.ICodeDescPair).Desc
+                Status = DirectCast(cbo.StatusComboBox.SelectedItem, pbInterfaces.ICodeDescPair).Desc
                 line = "Status: " & Status
                 g.DrawString(line, f, Brushes.Black, lm, y)
                 line = "Withholding"
@@ -301,9 +301,9 @@ Partial Public Class PayBreeze
             End If
 
             For Each tax As Summary.Amts In gSummary.StateTaxes
-                If tax.Type = pbInterfaces2.pbTaxType.Wage Then
+                If tax.Type = pbInterfaces.pbTaxType.Wage Then
                     Continue For
-                ElseIf tax.Type = pbInterfaces2.pbTaxType.CR_ Then
+                ElseIf tax.Type = pbInterfaces.pbTaxType.CR_ Then
                     If tax.Amt = 0 Then Continue For
                     Total -= tax.Amt
                 Else : Total += tax.Amt

@@ -11,7 +11,7 @@ Imports altevia.PayBreezeII.NewPayBreeze
 Imports altevia.PayBreezeII.ReportEarnings
 Imports altevia.GpBase.TypeHelper
 Imports Forms = System.Windows.Forms
-Imports Wrapper = Altevia.TaxEngine.Wrapper2
+Imports Wrapper = Altevia.TaxEngine.Wrapper
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class PayBreeze

@@ -2,6 +2,7 @@ Option Strict On
 Option Explicit On
 
 
+Namespace My.Resources
 '''<summary>
 '''  A strongly-typed resource class, for looking up localized strings, etc.
 '''</summary>
@@ -122,3 +123,4 @@ Friend Module Resources
         End Get
     End Property
 End Module
+End Namespace

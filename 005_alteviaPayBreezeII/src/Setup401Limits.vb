@@ -1,6 +1,6 @@
 Option Strict On
 Option Explicit On
-Imports Altevia.TaxEngine.Wrapper2
+Imports Altevia.TaxEngine.Wrapper
 Friend Class Setup401Limits
 	Inherits BaseWin
     Private Const T1AmtMsg As String = "Up until a maximum employee contribution of (use annual $ amount):"
@@ -50,7 +50,7 @@ Friend Class Setup401Limits
         End Select
 
         ' Tier 0's type decides the $/% choice for both tiers; Ok writes that same type to both.
-        If gPayer.Plan401Tiers(0).Type = Match401TypeCodes.Amount Then
+        If gPayer.Plan401Tiers(0).Type = Plan401TierType.MatchType.MatchAmount Then
             AmountRadioButton.Checked = True
         Else
             PercentRadioButton.Checked = True
@@ -138,9 +138,9 @@ Friend Class Setup401Limits
             .Match = txtT1Match.DoubleValue
             .MaxMatch = txtT1Max.DoubleValue
             If AmountRadioButton.Checked Then
-                .Type = Match401TypeCodes.Amount
+                .Type = Plan401TierType.MatchType.MatchAmount
             Else
-                .Type = Match401TypeCodes.Percent
+                .Type = Plan401TierType.MatchType.MatchPercent
             End If
         End With
 
@@ -148,9 +148,9 @@ Friend Class Setup401Limits
             .Match = txtT2Match.DoubleValue
             .MaxMatch = txtT2Max.DoubleValue
             If AmountRadioButton.Checked Then
-                .Type = Match401TypeCodes.Amount
+                .Type = Plan401TierType.MatchType.MatchAmount
             Else
-                .Type = Match401TypeCodes.Percent
+                .Type = Plan401TierType.MatchType.MatchPercent
             End If
         End With
 

@@ -9,14 +9,14 @@ Friend Class Summary
     Friend Class Amts
         Public Desc As String
         Public Amt As Double
-        Public Type As Altevia.TaxEngine.pbInterfaces2.pbTaxType
+        Public Type As Altevia.TaxEngine.pbInterfaces.pbTaxType
         Public Rate As Double
     End Class
 
     Friend Class PreTaxAmts
         Public Desc As String
         Public Amt As Double
-        Public Type As Altevia.TaxEngine.pbInterfaces2.pbPreTaxType
+        Public Type As Altevia.TaxEngine.pbInterfaces.pbPreTaxType
     End Class
 
     Private mCount As Integer = 0
@@ -75,7 +75,7 @@ Friend Class Summary
         Dim i As Integer
         Dim Desc As String
 
-        For Each Tax As Altevia.TaxEngine.pbInterfaces2.ITax In pbGlobal.gEngine.FedTaxObj.EmployeeTaxes
+        For Each Tax As Altevia.TaxEngine.pbInterfaces.ITax In pbGlobal.gEngine.FedTaxObj.EmployeeTaxes
             'now add the amounts to the accumulated amounts
             Dim newAmt As New Amts
             newAmt.Desc = Tax.TaxDescription.LongName
@@ -91,7 +91,7 @@ Friend Class Summary
             mFedAmts.Add(newAmt)
         Next Tax
 
-        For Each Tax As Altevia.TaxEngine.pbInterfaces2.ITax In pbGlobal.gEngine.StateTaxObj.EmployeeTaxes
+        For Each Tax As Altevia.TaxEngine.pbInterfaces.ITax In pbGlobal.gEngine.StateTaxObj.EmployeeTaxes
             'now add the amounts to the accumulated amounts
             Dim newAmt As New Amts
             newAmt.Desc = Tax.TaxDescription.LongName
@@ -106,11 +106,11 @@ Friend Class Summary
                     ' the panel's controls must stay in this order. If the first code is not "L",
                     ' Rate keeps its default of 0.
                     tPickList = CType(PayBreeze.StateFlowLayoutPanel.Controls.Item(0), pbPickListSelector)
-                    tS = CType(tPickList.StatusComboBox.SelectedItem, Altevia.TaxEngine.pbInterfaces2.ICodeDescPair).Code
+                    tS = CType(tPickList.StatusComboBox.SelectedItem, Altevia.TaxEngine.pbInterfaces.ICodeDescPair).Code
 
                     If tS = "L" Then
                         tPickList = CType(PayBreeze.StateFlowLayoutPanel.Controls.Item(1), pbPickListSelector)
-                        tS = CType(tPickList.StatusComboBox.SelectedItem, Altevia.TaxEngine.pbInterfaces2.ICodeDescPair).Code
+                        tS = CType(tPickList.StatusComboBox.SelectedItem, Altevia.TaxEngine.pbInterfaces.ICodeDescPair).Code
                         If tS = "O" Then  'Other
                             Dim tCP As pbAmount = CType(PayBreeze.StateFlowLayoutPanel.Controls.Item(2), pbAmount)
                             newAmt.Rate = tCP.AmtPbNumTextBox.DoubleValue
@@ -129,7 +129,7 @@ Friend Class Summary
             mStateAmts.Add(newAmt)
         Next Tax
 
-        For Each PreTax As Altevia.TaxEngine.pbInterfaces2.IPreTaxPlan In pbGlobal.gEngine.PreTaxPlans
+        For Each PreTax As Altevia.TaxEngine.pbInterfaces.IPreTaxPlan In pbGlobal.gEngine.PreTaxPlans
             ' Plans with a zero amount are skipped, so positions in mPreTaxAmts do not line up
             ' with PreTaxPlans. That is why Accumulate matches by description and type instead.
             If PreTax.Amount <> 0 Then

@@ -1,7 +1,7 @@
 Option Compare Text
 Imports Altevia.OrgTools
-Imports Altevia.TaxEngine.Wrapper2
-Imports Altevia.TaxEngine.pbInterfaces2
+Imports Altevia.TaxEngine.Wrapper
+Imports Altevia.TaxEngine.pbInterfaces
 
 Public Class W4
     Inherits BaseWin
@@ -91,11 +91,11 @@ Public Class W4
             If PreTax.Amount = 0 Then Continue For
 
             Select Case PreTax.Type
-                Case pbPreTaxType.IRC401
+                Case pbPreTaxType.Plan401k
                     Reg401Label.Enabled = True
                     Pre401kPbNumTextBox.Enabled = True
                     Pre401kPbNumTextBox.Text = gPayee.Contribution401kYTDAmt.ToString
-                Case pbPreTaxType.IRC414catchup
+                Case pbPreTaxType.Plan401kCatchUp
                     CatchUpLabel.Enabled = True
                     PreCatchUpPbNumTextBox.Enabled = True
                     PreCatchUpPbNumTextBox.Text = pbGlobal.gPayee.ContributionCatchup401kYTDAmt.ToString

@@ -10,7 +10,7 @@ Public Class pbAllowances
     ''' Width is the label text width plus 10 pixels. Bounds the prompt leaves as Nothing keep the
     ''' designer range of 0 to 999.
     ''' </summary>
-    Public Sub New(ByVal Eng As Wrapper2.TaxWrapper, ByVal Prompt As pbInterfaces2.IPrompt, ByVal Tax As pbInterfaces2.ITax, ByVal fnt As Font)
+    Public Sub New(ByVal Eng As Wrapper.TaxWrapper, ByVal Prompt As pbInterfaces.IPrompt, ByVal Tax As pbInterfaces.ITax, ByVal fnt As Font)
         Me.InitializeComponent()
         mEngine = Eng
         mPrompt = Prompt

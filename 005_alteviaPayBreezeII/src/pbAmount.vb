@@ -17,7 +17,7 @@ Public Class pbAmount
     Public Sub New()
         InitializeComponent()
     End Sub
-    Public Sub New(ByVal Eng As Wrapper2.TaxWrapper, ByVal Prompt As pbInterfaces2.IPrompt, ByVal Tax As pbInterfaces2.ITax, ByVal fnt As Font)
+    Public Sub New(ByVal Eng As Wrapper.TaxWrapper, ByVal Prompt As pbInterfaces.IPrompt, ByVal Tax As pbInterfaces.ITax, ByVal fnt As Font)
         InitializeComponent()
 
         mEngine = Eng
@@ -28,12 +28,12 @@ Public Class pbAmount
         ' Writing the default text must not reach mTax, so TextChanged is suppressed until the end
         ' of the constructor.
         mSkipChange = True
-        If Prompt.ValueType = pbInterfaces2.pbPromptValueType.Percentage Then
+        If Prompt.ValueType = pbInterfaces.pbPromptValueType.Percentage Then
             ' Only percentage prompts pass through the IsRate setter here, so only they are
             ' resized by SetMaxWidth. Amount prompts keep the designer width.
             Me.IsRate = True
         End If
-        If Prompt.ValueType = pbInterfaces2.pbPromptValueType.Currency Then
+        If Prompt.ValueType = pbInterfaces.pbPromptValueType.Currency Then
             ' Currency prompts drop the currency symbol, for example 1234.5 shows as "1,234.50".
             ' Other amounts keep "C".
             mAmtFormat = "#,##0.00"

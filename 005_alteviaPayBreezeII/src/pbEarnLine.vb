@@ -1,7 +1,7 @@
 Option Compare Text
 
-Imports Altevia.TaxEngine.pbInterfaces2
-Imports Altevia.TaxEngine.Wrapper2
+Imports Altevia.TaxEngine.pbInterfaces
+Imports Altevia.TaxEngine.Wrapper
 Imports Altevia.PayBreezeII.UserDataClasses
 
 ''' <summary>

@@ -34,8 +34,8 @@ Public Class pbEarnlineDesc
 
     Private Sub OptionsDescLabel_FontChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptionsDescLabel.FontChanged
         ' Keeps the Options link underlined when a new font arrives, such as one inherited from
-        ' the parent; the reassigned font already carries the underline, so it does not change
-        ' again.
-        OptionsDescLabel.Font = New Drawing.Font(OptionsDescLabel.Font, System.Drawing.FontStyle.Underline)
+        ' the parent; a font that already carries the underline is left, so the change does not
+        ' repeat.
+        If Not OptionsDescLabel.Font.Underline Then OptionsDescLabel.Font = New Drawing.Font(OptionsDescLabel.Font, System.Drawing.FontStyle.Underline)
     End Sub
 End Class

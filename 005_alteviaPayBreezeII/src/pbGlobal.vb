@@ -4,8 +4,8 @@ Imports System.IO
 Imports altevia.UtilityFunctions
 Imports altevia.PayBreezeII.pbSupport
 Imports altevia.PayBreezeII.UserDataClasses
-Imports Altevia.TaxEngine.Wrapper2
-Imports Altevia.TaxEngine.pbInterfaces2
+Imports Altevia.TaxEngine.Wrapper
+Imports Altevia.TaxEngine.pbInterfaces
 
 Module pbGlobal
 
@@ -349,7 +349,7 @@ Module pbGlobal
 
         mLicYear = mLicInfo.LicYear
 
-        Dim VersionList As Integer() = Altevia.TaxEngine.Wrapper2.TaxWrapper.AvailableYears
+        Dim VersionList As Integer() = Altevia.TaxEngine.Wrapper.TaxWrapper.AvailableYears
         Dim ver As Integer
         For Each ver In VersionList
             Dim TheCodes As New LicCodes

@@ -11,7 +11,7 @@ Public Class pbPickListSelector : Inherits altevia.PayBreezeII.pbUIUserControl
         ' Add any initialization after the InitializeComponent() call.
     End Sub
 
-    Public Sub New(ByVal Eng As Altevia.TaxEngine.Wrapper2.TaxWrapper, ByVal Prompt As Altevia.TaxEngine.pbInterfaces2.IPrompt, ByVal Tax As Altevia.TaxEngine.pbInterfaces2.ITax, ByVal fnt As System.Drawing.Font)
+    Public Sub New(ByVal Eng As Altevia.TaxEngine.Wrapper.TaxWrapper, ByVal Prompt As Altevia.TaxEngine.pbInterfaces.IPrompt, ByVal Tax As Altevia.TaxEngine.pbInterfaces.ITax, ByVal fnt As System.Drawing.Font)
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
 
@@ -33,11 +33,11 @@ Public Class pbPickListSelector : Inherits altevia.PayBreezeII.pbUIUserControl
         Dim CurrentValue As String = mPrompt.DeftValue.ToString
         ' Option Compare Text makes the code and name matches below case-insensitive. If no entry
         ' matches the default, nothing is selected.
-        If Prompt.Type = Altevia.TaxEngine.pbInterfaces2.pbPromptType.PickList _
-        Or Prompt.Type = Altevia.TaxEngine.pbInterfaces2.pbPromptType.eeStatus Then
+        If Prompt.Type = Altevia.TaxEngine.pbInterfaces.pbPromptType.PickList _
+        Or Prompt.Type = Altevia.TaxEngine.pbInterfaces.pbPromptType.eeStatus Then
             StatusComboBox.DisplayMember = "Desc"
             StatusComboBox.ValueMember = "Code"
-            For Each p As Altevia.TaxEngine.pbInterfaces2.ICodeDescPair In mPrompt.PickList
+            For Each p As Altevia.TaxEngine.pbInterfaces.ICodeDescPair In mPrompt.PickList
                 StatusComboBox.Items.Add(p)
                 If p.Code = CurrentValue Then StatusComboBox.SelectedItem = p
                 Dim SZ As System.Drawing.SizeF = g.MeasureString(p.Desc, StatusComboBox.Font)
@@ -51,7 +51,7 @@ Public Class pbPickListSelector : Inherits altevia.PayBreezeII.pbUIUserControl
         Else
             StatusComboBox.DisplayMember = "Name"
             StatusComboBox.ValueMember = "Name"
-            For Each t As Altevia.TaxEngine.pbInterfaces2.ITaxDefinition In mTax.TaxDescription.TaxDefinitions
+            For Each t As Altevia.TaxEngine.pbInterfaces.ITaxDefinition In mTax.TaxDescription.TaxDefinitions
                 StatusComboBox.Items.Add(t)
                 If t.Name = CurrentValue Then StatusComboBox.SelectedItem = t
                 Dim SZ As System.Drawing.SizeF = g.MeasureString(t.Name, StatusComboBox.Font)
@@ -76,10 +76,10 @@ Public Class pbPickListSelector : Inherits altevia.PayBreezeII.pbUIUserControl
     Private Sub StatusComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles StatusComboBox.SelectedIndexChanged
         ' Tax-definition prompts store the definition name, and other prompts store the pair's
         ' code.
-        If Prompt.Type = altevia.TaxEngine.pbInterfaces2.pbPromptType.TaxDefinition Then
-            mTax.PromptValues(mPrompt.MyIndex) = CType(StatusComboBox.SelectedItem, Altevia.TaxEngine.pbInterfaces2.ITaxDefinition).Name
+        If Prompt.Type = altevia.TaxEngine.pbInterfaces.pbPromptType.TaxDefinition Then
+            mTax.PromptValues(mPrompt.MyIndex) = CType(StatusComboBox.SelectedItem, Altevia.TaxEngine.pbInterfaces.ITaxDefinition).Name
         Else
-            mTax.PromptValues(mPrompt.MyIndex) = CType(StatusComboBox.SelectedItem, Altevia.TaxEngine.pbInterfaces2.ICodeDescPair).Code
+            mTax.PromptValues(mPrompt.MyIndex) = CType(StatusComboBox.SelectedItem, Altevia.TaxEngine.pbInterfaces.ICodeDescPair).Code
         End If
         If SpecialCallBack IsNot Nothing Then
             MyCallBack.Invoke(Me, StatusComboBox.SelectedItem)

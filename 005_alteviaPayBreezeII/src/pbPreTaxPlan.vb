@@ -1,21 +1,21 @@
 Option Compare Text
 
-Imports Altevia.TaxEngine.pbInterfaces2
-Imports Altevia.TaxEngine.Wrapper2
+Imports Altevia.TaxEngine.pbInterfaces
+Imports Altevia.TaxEngine.Wrapper
 
 Partial Public Class pbPreTaxPlan
 
     'Will keep copy in memory to avoid looking up in array
-    Shared Plans As Type = GetType(Altevia.TaxEngine.pbInterfaces2.pbPreTaxType)
+    Shared Plans As Type = GetType(Altevia.TaxEngine.pbInterfaces.pbPreTaxType)
 
     'Names of the pre-tax plan types.
     Public Shared Names() As String = System.Enum.GetNames(Plans)
 
     'Plan Interface
-    Friend mThePlan As Altevia.TaxEngine.pbInterfaces2.IPreTaxPlan
+    Friend mThePlan As Altevia.TaxEngine.pbInterfaces.IPreTaxPlan
 
     'Tax Wrapper
-    Dim mEngine As Altevia.TaxEngine.Wrapper2.TaxWrapper
+    Dim mEngine As Altevia.TaxEngine.Wrapper.TaxWrapper
 
     'Initial Constructor
     Private Sub New()

@@ -1,5 +1,5 @@
-Imports Altevia.TaxEngine.pbInterfaces2
-Imports Altevia.TaxEngine.Wrapper2
+Imports Altevia.TaxEngine.pbInterfaces
+Imports Altevia.TaxEngine.Wrapper
 
 ''' <summary>
 ''' Header row labelling the columns of pbPreTaxPlan rows; holds no logic.

@@ -18,7 +18,7 @@ Public Class pbRWResults
 
     Private mSkipChange As Boolean = False
 
-    Protected mEngine As Altevia.TaxEngine.Wrapper2.TaxWrapper
+    Protected mEngine As Altevia.TaxEngine.Wrapper.TaxWrapper
 
     Private mLockProp As String
     Private mLocked As Boolean
@@ -46,11 +46,11 @@ Public Class pbRWResults
         ' The lock flag flows only from the engine to the control. The Format handler turns it
         ' into the back colour and keeps mLocked in step.
         mLockedBinding = New Binding("BackColor", BS, LockProp, True, DataSourceUpdateMode.Never)
-        ValueTextBox.DataBindings.Add(mLockedBinding)
         AddHandler mLockedBinding.Format, AddressOf OnResultsLockedBindingFormat
+        ValueTextBox.DataBindings.Add(mLockedBinding)
 
         ' Throws InvalidCastException unless the data source is a TaxWrapper.
-        mEngine = DirectCast(BS.DataSource, Altevia.TaxEngine.Wrapper2.TaxWrapper)
+        mEngine = DirectCast(BS.DataSource, Altevia.TaxEngine.Wrapper.TaxWrapper)
 
         mLockProp = LockProp
 
@@ -64,11 +64,11 @@ Public Class pbRWResults
         InitializeComponent()
 
         AddHandler mBinding.Parse, AddressOf OnResultsWrite
-        mEngine = DirectCast(BS.DataSource, Altevia.TaxEngine.Wrapper2.TaxWrapper)
+        mEngine = DirectCast(BS.DataSource, Altevia.TaxEngine.Wrapper.TaxWrapper)
 
         mLockedBinding = New Binding("BackColor", BS, LockProp, True, DataSourceUpdateMode.Never)
-        ValueTextBox.DataBindings.Add(mLockedBinding)
         AddHandler mLockedBinding.Format, AddressOf OnResultsLockedBindingFormat
+        ValueTextBox.DataBindings.Add(mLockedBinding)
 
         mLockProp = LockProp
 
@@ -103,12 +103,12 @@ Public Class pbRWResults
         BackDoor(0)
     End Sub
 
-    Private mLowLevelTax As Altevia.TaxEngine.pbInterfaces2.ITax
-    Public Property LowLevelTax() As Altevia.TaxEngine.pbInterfaces2.ITax
+    Private mLowLevelTax As Altevia.TaxEngine.pbInterfaces.ITax
+    Public Property LowLevelTax() As Altevia.TaxEngine.pbInterfaces.ITax
         Get
             Return mLowLevelTax
         End Get
-        Set(ByVal value As Altevia.TaxEngine.pbInterfaces2.ITax)
+        Set(ByVal value As Altevia.TaxEngine.pbInterfaces.ITax)
             mLowLevelTax = value
         End Set
     End Property
@@ -135,7 +135,7 @@ Public Class pbRWResults
         mEngine.Calculate()
         mEngine.DescribeCalc = False
 
-        For Each Tax As Altevia.TaxEngine.pbInterfaces2.ITax In mEngine.FedTaxObj.EmployeeTaxes
+        For Each Tax As Altevia.TaxEngine.pbInterfaces.ITax In mEngine.FedTaxObj.EmployeeTaxes
             If Not Tax.CalcDesc Is Nothing Then
                 AllDesc.AddRange(Tax.CalcDesc)
             End If
@@ -144,7 +144,7 @@ Public Class pbRWResults
         ' lines become 4 with the separator, so cnt = 4. No state lines means no second separator.
         If AllDesc.Count > 0 Then AllDesc.Add("---------------")
         Dim cnt As Int32 = AllDesc.Count
-        For Each Tax As Altevia.TaxEngine.pbInterfaces2.ITax In mEngine.StateTaxObj.EmployeeTaxes
+        For Each Tax As Altevia.TaxEngine.pbInterfaces.ITax In mEngine.StateTaxObj.EmployeeTaxes
             If Not Tax.CalcDesc Is Nothing Then
                 AllDesc.AddRange(Tax.CalcDesc)
             End If
@@ -180,6 +180,8 @@ Public Class pbRWResults
             tb.BackColor = Color.White
             mLocked = False
         End If
+        ' The binding sets BackColor, so it is handed the colour rather than the flag.
+        e.Value = tb.BackColor
     End Sub
 
     ''' <summary>

@@ -1,5 +1,5 @@
 Imports altevia.PayBreezeII.pbGlobal
-Imports Altevia.TaxEngine.pbInterfaces2
+Imports Altevia.TaxEngine.pbInterfaces
 
 Public Class pbStatePage
 

@@ -1,7 +1,7 @@
 Option Compare Text
 
-Imports altevia.TaxEngine.pbInterfaces2
-Imports altevia.TaxEngine.Wrapper2
+Imports altevia.TaxEngine.pbInterfaces
+Imports altevia.TaxEngine.Wrapper
 
 
 ''' <summary>
@@ -10,7 +10,7 @@ Imports altevia.TaxEngine.Wrapper2
 ''' <code>pbUIUserControlTemplate</code>
 ''' This class will be tightly couple to the <code>detailTaxControl</code> and will serve the packagw identifier <code>IPrompt</code>
 ''' as implemented in <see cref="pbPromptAbs"/> and because it is to be binded with a property of the tax object, it will implement the
-''' <see cref="Altevia.TaxEngine.pbInterfaces2.ITax"/> interface.
+''' <see cref="Altevia.TaxEngine.pbInterfaces.ITax"/> interface.
 ''' <list type="number">
 '''   <item>The <code>Description()</code> method will be overridden by descendants.<see cref="Description"/></item>
 '''   <item>The <code>Value()</code> method will be overridden by descendants.<see cref="Value"/></item>
@@ -20,8 +20,8 @@ Imports altevia.TaxEngine.Wrapper2
 ''' </summary>
 ''' <remarks>
 ''' <para><code>userControls</code> inherit from the base-packaged identifier interface <code>IPrompt</code>
-''' which is exposed via <see cref="Altevia.TaxEngine.Wrapper2.TaxWrapper.GetCodeObjByHdrAndKey"/></para>
-''' <para>When this userControl, called instance is INITIALIZED it checks the <see cref="Altevia.TaxEngine.pbInterfaces2.ITaxObject"/>.<see cref="Altevia.TaxEngine.pbInterfaces2.ITax"/>.IsRelavantPrompt method
+''' which is exposed via <see cref="Altevia.TaxEngine.Wrapper.TaxWrapper.GetCodeObjByHdrAndKey"/></para>
+''' <para>When this userControl, called instance is INITIALIZED it checks the <see cref="Altevia.TaxEngine.pbInterfaces.ITaxObject"/>.<see cref="Altevia.TaxEngine.pbInterfaces.ITax"/>.IsRelavantPrompt method
 ''' which determines which prompt is relavant for the employee's situation or configuraion.  If it passes the test it will become visible and enabled </para>.
 ''' </remarks>
 ''' <example> To use the pbUIUserControlTemplate:
@@ -134,7 +134,7 @@ Public Class pbUIUserControl
                 Case pbPromptType.CodeDesc, pbPromptType.ExemptExcld
                     ' This returns the pair's Desc, not its Code, and needs an item to be
                     ' selected.
-                    Return CType(CType(Me, pbPickListSelector).StatusComboBox.SelectedItem, Altevia.TaxEngine.pbInterfaces2.ICodeDescPair).Desc
+                    Return CType(CType(Me, pbPickListSelector).StatusComboBox.SelectedItem, Altevia.TaxEngine.pbInterfaces.ICodeDescPair).Desc
                 Case pbPromptType.InDep
                     Return CType(Me, pbPickListSelector).StatusComboBox.GetItemText(CType(Me, pbPickListSelector).StatusComboBox.SelectedItem)
                 Case Else

@@ -12,7 +12,7 @@ Public Class pbUpDown
         'Add any initialization after the InitializeComponent() call.
 
     End Sub
-    Public Sub New(ByVal Eng As Wrapper2.TaxWrapper, ByVal Prompt As pbInterfaces2.IPrompt, ByVal Tax As pbInterfaces2.ITax, ByVal fnt As Font)
+    Public Sub New(ByVal Eng As Wrapper.TaxWrapper, ByVal Prompt As pbInterfaces.IPrompt, ByVal Tax As pbInterfaces.ITax, ByVal fnt As Font)
 
         InitializeComponent()
 

@@ -117,9 +117,9 @@ Namespace My
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("Plan401k")>  _
-        Public Property PreTax1Type() As Global.Altevia.TaxEngine.pbInterfaces2.pbPreTaxType
+        Public Property PreTax1Type() As Global.Altevia.TaxEngine.pbInterfaces.pbPreTaxType
             Get
-                Return CType(Me("PreTax1Type"),Global.Altevia.TaxEngine.pbInterfaces2.pbPreTaxType)
+                Return CType(Me("PreTax1Type"),Global.Altevia.TaxEngine.pbInterfaces.pbPreTaxType)
             End Get
             Set
                 Me("PreTax1Type") = value
@@ -141,9 +141,9 @@ Namespace My
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("Plan125")>  _
-        Public Property PreTax2Type() As Global.Altevia.TaxEngine.pbInterfaces2.pbPreTaxType
+        Public Property PreTax2Type() As Global.Altevia.TaxEngine.pbInterfaces.pbPreTaxType
             Get
-                Return CType(Me("PreTax2Type"),Global.Altevia.TaxEngine.pbInterfaces2.pbPreTaxType)
+                Return CType(Me("PreTax2Type"),Global.Altevia.TaxEngine.pbInterfaces.pbPreTaxType)
             End Get
             Set
                 Me("PreTax2Type") = value
@@ -165,9 +165,9 @@ Namespace My
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("Plan125")>  _
-        Public Property PreTax3Type() As Global.Altevia.TaxEngine.pbInterfaces2.pbPreTaxType
+        Public Property PreTax3Type() As Global.Altevia.TaxEngine.pbInterfaces.pbPreTaxType
             Get
-                Return CType(Me("PreTax3Type"),Global.Altevia.TaxEngine.pbInterfaces2.pbPreTaxType)
+                Return CType(Me("PreTax3Type"),Global.Altevia.TaxEngine.pbInterfaces.pbPreTaxType)
             End Get
             Set
                 Me("PreTax3Type") = value
@@ -189,9 +189,9 @@ Namespace My
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("Plan125")>  _
-        Public Property PreTax4Type() As Global.Altevia.TaxEngine.pbInterfaces2.pbPreTaxType
+        Public Property PreTax4Type() As Global.Altevia.TaxEngine.pbInterfaces.pbPreTaxType
             Get
-                Return CType(Me("PreTax4Type"),Global.Altevia.TaxEngine.pbInterfaces2.pbPreTaxType)
+                Return CType(Me("PreTax4Type"),Global.Altevia.TaxEngine.pbInterfaces.pbPreTaxType)
             End Get
             Set
                 Me("PreTax4Type") = value
@@ -213,9 +213,9 @@ Namespace My
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("PlanHSA")>  _
-        Public Property PreTax5Type() As Global.Altevia.TaxEngine.pbInterfaces2.pbPreTaxType
+        Public Property PreTax5Type() As Global.Altevia.TaxEngine.pbInterfaces.pbPreTaxType
             Get
-                Return CType(Me("PreTax5Type"),Global.Altevia.TaxEngine.pbInterfaces2.pbPreTaxType)
+                Return CType(Me("PreTax5Type"),Global.Altevia.TaxEngine.pbInterfaces.pbPreTaxType)
             End Get
             Set
                 Me("PreTax5Type") = value
@@ -237,9 +237,9 @@ Namespace My
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("Plan401kCatchUp")>  _
-        Public Property PreTax6Type() As Global.Altevia.TaxEngine.pbInterfaces2.pbPreTaxType
+        Public Property PreTax6Type() As Global.Altevia.TaxEngine.pbInterfaces.pbPreTaxType
             Get
-                Return CType(Me("PreTax6Type"),Global.Altevia.TaxEngine.pbInterfaces2.pbPreTaxType)
+                Return CType(Me("PreTax6Type"),Global.Altevia.TaxEngine.pbInterfaces.pbPreTaxType)
             End Get
             Set
                 Me("PreTax6Type") = value
@@ -405,9 +405,9 @@ Namespace My
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("Weekly")>  _
-        Public Property LastPayPeriod() As Global.Altevia.TaxEngine.pbInterfaces2.pbPeriodWorked
+        Public Property LastPayPeriod() As Global.Altevia.TaxEngine.pbInterfaces.pbPeriodWorked
             Get
-                Return CType(Me("LastPayPeriod"),Global.Altevia.TaxEngine.pbInterfaces2.pbPeriodWorked)
+                Return CType(Me("LastPayPeriod"),Global.Altevia.TaxEngine.pbInterfaces.pbPeriodWorked)
             End Get
             Set
                 Me("LastPayPeriod") = value
@@ -417,9 +417,9 @@ Namespace My
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("Weeks")>  _
-        Public Property LastOtherUnitType() As Global.Altevia.TaxEngine.pbInterfaces2.pbOtherPeriodUnits
+        Public Property LastOtherUnitType() As Global.Altevia.TaxEngine.pbInterfaces.pbOtherPeriodUnits
             Get
-                Return CType(Me("LastOtherUnitType"),Global.Altevia.TaxEngine.pbInterfaces2.pbOtherPeriodUnits)
+                Return CType(Me("LastOtherUnitType"),Global.Altevia.TaxEngine.pbInterfaces.pbOtherPeriodUnits)
             End Get
             Set
                 Me("LastOtherUnitType") = value
