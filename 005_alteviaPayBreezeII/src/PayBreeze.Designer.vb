@@ -1037,7 +1037,7 @@ Partial Class PayBreeze
         'PreTaxPanel
         '
         Me.PreTaxPanel.AutoSize = True
-        Me.PreTaxPanel.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PreTaxPanel.Dock = System.Windows.Forms.DockStyle.Top
         Me.PreTaxPanel.Location = New System.Drawing.Point(0, 14)
         Me.PreTaxPanel.Margin = New System.Windows.Forms.Padding(0)
         Me.PreTaxPanel.Name = "PreTaxPanel"
