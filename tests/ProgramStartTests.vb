@@ -1,0 +1,43 @@
+Imports System.Windows.Forms
+Imports altevia.PayBreezeII
+Imports Xunit
+
+Public Class ProgramStartTests
+    <Fact>
+    Public Sub MainStartsInDemoModeWithTheEngineStatesAndPayer()
+        altevia.PayBreezeII.My.MySettings.Default.DemoMsgDate = DateString
+        pbGlobal.gValidStates.Clear()
+        pbGlobal.Main()
+        Assert.True(pbGlobal.IsDemo)
+        Assert.Equal(1, pbGlobal.TheRegion)
+        Assert.NotNull(pbGlobal.gEngine)
+        Assert.Equal(New String() {"XX", "AZ", "CA"}, pbGlobal.gValidStates.Keys.ToArray)
+        Assert.Equal("California", pbGlobal.StartState)
+        Assert.Equal(altevia.PayBreezeII.My.MySettings.Default.CompanyName, pbGlobal.gPayer.Name)
+    End Sub
+
+    <Fact>
+    Public Sub MainWindowCalculatesAPaycheckAsEarningsAreTyped()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartMainWindow()
+        Try
+            Main.PeriodComboBox.SelectedIndex = Altevia.TaxEngine.pbInterfaces.pbPeriodWorked.BiWeekly
+            Dim Line As pbEarnLine = pbGlobal.gEarnLines(0)
+            Line.DescTextBox.Text = "Regular"
+            Line.HoursPbNumTextBox.Text = "40"
+            Line.RatePbNumTextBox.Text = "25.00"
+            Application.DoEvents()
+            Dim Engine = pbGlobal.gEngine
+            Assert.Equal(1000.0, Engine.Earnings.TotalEarnings)
+            ' 26,000 a year single: (26,000 - 16,100) x 10% = 990, / 26
+            Assert.Equal(38.08, Engine.FedWH)
+            Assert.Equal(62.0, Engine.FedSSTax)
+            Assert.Equal(14.5, Engine.FedMediCareTax)
+            Assert.Equal(Engine.FedWH, Main.FedWHPbRWResults.ValueTextBox.DoubleValue)
+            Assert.Equal(Engine.StWH, Main.StWHPbRWResults.ValueTextBox.DoubleValue)
+            Assert.Equal(Engine.NetPay, Main.NetPayPbRWResults.ValueTextBox.DoubleValue)
+            Assert.Equal(1000 - 38.08 - 62 - 14.5 - Engine.StWH - Engine.StLocTax1Tax, Engine.NetPay, 2)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+End Class
