@@ -109,7 +109,7 @@ Public Class pbUIUserControl
         Get
             'Must implement IPrompt Type
             Select Case mPrompt.Type
-                Case pbPromptType.PickList
+                Case pbPromptType.AllowanceSelectLine
                     If mPrompt.SubType = pbPromptSubType.Currency Then
                         ' Currency values are shown with grouping and two decimals, for example
                         ' 1234.5 becomes "1,234.50".
@@ -144,7 +144,7 @@ Public Class pbUIUserControl
         End Get
         Set(ByVal value As String)
             Select Case mPrompt.Type
-                Case pbPromptType.PickList
+                Case pbPromptType.AllowanceSelectLine
                     If mPrompt.SubType = pbPromptSubType.Currency Then
                         CType(Me, pbAmount).AmtPbNumTextBox.Text = value
 
@@ -189,7 +189,7 @@ Public Class pbUIUserControl
     ''' </summary>
     Public Overridable Sub Reset()
         Select Case mPrompt.Type
-            Case pbPromptType.PickList
+            Case pbPromptType.AllowanceSelectLine
                 If mPrompt.SubType = pbPromptSubType.Currency Then
                     CType(Me, pbAmount).AmtPbNumTextBox.Text = ""
                 Else
@@ -419,7 +419,7 @@ Public Class pbUIUserControl
                         Else
                             PromptString = "Enter any additional " & TaxTypeName & " withholding requested by employee."
                         End If
-                    Case pbPromptType.PickList
+                    Case pbPromptType.AllowanceSelectLine
                         If .ValueType = pbPromptValueType.Currency Then
                             PromptString = "Enter employee " + mPrompt.Desc & "." 'Desc can be used instead - Description() method
                             Exit Select

@@ -1,0 +1,32 @@
+Imports System.Windows.Forms
+Imports altevia.PayBreezeII
+Imports Xunit
+
+''' <summary>
+''' Lines of the first commit that gave wrong results on the jobs' paths, mended.
+''' </summary>
+Public Class SlipTests
+    <Fact>
+    Public Sub ResetFormPutsTheTaxPromptsBackToTheirDefaults()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartMainWindow()
+        Try
+            Dim Allowances As pbAllowances = Main.FedFlowLayoutPanel.Controls.OfType(Of pbAllowances)().First
+            Allowances.AllowNumericUpDown.Value = 3
+            Assert.Equal(3, pbGlobal.gEngine.FedAllowances)
+            Main.ResetToolStripButton.PerformClick()
+            Assert.Equal(0D, Allowances.AllowNumericUpDown.Value)
+            Assert.Equal(0, pbGlobal.gEngine.FedAllowances)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+End Class
+
+Public Class EngineStartSlipTests
+    <Fact>
+    Public Sub AnEngineThatCannotBeBuiltReachesMainsHandler()
+        ' pbGlobal.Main catches ApplicationException around New TaxWrapper.
+        Dim Failure As Exception = Record.Exception(Function() New Altevia.TaxEngine.Wrapper.TaxWrapper(2019, 1, True))
+        Assert.IsType(Of ApplicationException)(Failure)
+    End Sub
+End Class
