@@ -30,3 +30,23 @@ Public Class EngineStartSlipTests
         Assert.IsType(Of ApplicationException)(Failure)
     End Sub
 End Class
+
+Public Class LayoutSlipTests
+    <Fact>
+    Public Sub APreTaxPlanRowShowsDescriptionTypeHowAndAmountInOrder()
+        Dim Plan As New pbPreTaxPlan(New Altevia.TaxEngine.Wrapper.TaxWrapper(2026, 1, True), "Plan", False, Altevia.TaxEngine.pbInterfaces.pbPreTaxType.Plan401k)
+        With Plan.PlanTableLayoutPanel
+            Assert.Equal(0, .GetPositionFromControl(Plan.DescTextBox).Column)
+            Assert.Equal(1, .GetPositionFromControl(Plan.TypeComboBox).Column)
+            Assert.Equal(2, .GetPositionFromControl(Plan.HowComboBox).Column)
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub WithoutAccountsBothDeductionHeadersSpanTheAccountColumn()
+        Dim Header As New pbDedRowDesc
+        Header.Accounting = False
+        Assert.Equal(2, Header.DedTableLayoutPanel1.GetColumnSpan(Header.DedTableLayoutPanel1.GetControlFromPosition(0, 0)))
+        Assert.Equal(2, Header.DedTableLayoutPanel2.GetColumnSpan(Header.DedTableLayoutPanel2.GetControlFromPosition(0, 0)))
+    End Sub
+End Class

@@ -30,14 +30,14 @@ Public Class pbDedRowDesc
                 ' make an account label
                 DedTableLayoutPanel1.SetColumnSpan(AccountControl, 1)
                 AccountLabel.Visible = True
-                DedTableLayoutPanel1.SetColumnSpan(AccountControl2, 1)
+                DedTableLayoutPanel2.SetColumnSpan(AccountControl2, 1)
                 AccountLabel2.Visible = True
             Else
                 ' remove the account label
                 AccountLabel.Visible = False
                 DedTableLayoutPanel1.SetColumnSpan(AccountControl, 2)
                 AccountLabel2.Visible = False
-                DedTableLayoutPanel1.SetColumnSpan(AccountControl2, 2)
+                DedTableLayoutPanel2.SetColumnSpan(AccountControl2, 2)
             End If
             mAccounting = value
         End Set

@@ -40,8 +40,8 @@ Partial Class pbPreTaxPlan
     Me.PlanTableLayoutPanel.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 98.0!))
     Me.PlanTableLayoutPanel.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 35.0!))
     Me.PlanTableLayoutPanel.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 69.0!))
-    Me.PlanTableLayoutPanel.Controls.Add(Me.HowComboBox, 0, 0)
-    Me.PlanTableLayoutPanel.Controls.Add(Me.TypeComboBox, 0, 0)
+    Me.PlanTableLayoutPanel.Controls.Add(Me.HowComboBox, 2, 0)
+    Me.PlanTableLayoutPanel.Controls.Add(Me.TypeComboBox, 1, 0)
     Me.PlanTableLayoutPanel.Controls.Add(Me.DescTextBox, 0, 0)
     Me.PlanTableLayoutPanel.Controls.Add(Me.AmtPbNumTextBox, 3, 0)
     Me.PlanTableLayoutPanel.Dock = System.Windows.Forms.DockStyle.Top
