@@ -213,7 +213,6 @@ Partial Public Class PayBreeze
             gPayer.State = .CompanyState
             gPayer.Zip = .CompanyZip
             gPayer.TiersCount = .CompanyTierCount
-            gPayer.Max401Rate = .CompanyMax401Rate
             gPayer.GrossUpDesc = .GrossUpLineDesc
             ' Only the first two 401(k) tiers are restored, so Plan401Tiers must hold at least two
             ' entries.
