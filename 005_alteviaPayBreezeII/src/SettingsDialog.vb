@@ -110,10 +110,10 @@ Public Class SettingsDialog
     End Function
 
     ''' <summary>
-    ''' A page's layout: a scrolling table of rows, the caption in the first column.
+    ''' A page's layout: a table of rows as tall as its rows, the caption in the first column.
     ''' </summary>
     Friend Shared Function PageTable(ByVal Page As UserControl) As TableLayoutPanel
-        Dim Table As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2, .AutoScroll = True}
+        Dim Table As New TableLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True, .ColumnCount = 2}
         Table.ColumnStyles.Add(New ColumnStyle(SizeType.AutoSize))
         Table.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 100))
         Page.Controls.Add(Table)

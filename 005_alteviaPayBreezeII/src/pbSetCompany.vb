@@ -9,7 +9,7 @@ Public Class pbSetCompany
     Implements ISettings
 
     Public NameTextBox, Addr1TextBox, Addr2TextBox, CityTextBox, StateTextBox, GrossUpTextBox As New TextBox
-    Public ZipMaskedTextBox As New MaskedTextBox With {.Mask = "00000-9999"}
+    Public ZipMaskedTextBox As New MaskedTextBox With {.Mask = "00000"}
 
     Public Sub New()
         Dim Table As TableLayoutPanel = SettingsDialog.PageTable(Me)
