@@ -49,19 +49,19 @@ Public Class UserData
 End Class
 
 ''' <summary>
-''' Saved earnings types: each description with its options (imputed, plan and tax exclusions,
-''' flat rates).
+''' A saved list of descriptions over one of the UserDataSet's tables, offered to the description
+''' boxes as their auto-complete list.
 ''' </summary>
-Public Class EarningsTypes
-    Private mTable As UserDataSet.EarnTypesDataTableDataTable
+Public MustInherit Class UserDataList
+    Private mTable As DataTable
     Private mReadOnly As Boolean
     Private mList As New AutoCompleteStringCollection
 
-    Friend Sub New(ByVal Table As UserDataSet.EarnTypesDataTableDataTable, ByVal IsReadOnly As Boolean)
+    Friend Sub New(ByVal Table As DataTable, ByVal IsReadOnly As Boolean)
         mTable = Table
         mReadOnly = IsReadOnly
-        For Each Row As UserDataSet.EarnTypesDataTableRow In mTable
-            mList.Add(Row.Description)
+        For Each Row As DataRow In mTable.Rows
+            mList.Add(CStr(Row("Description")))
         Next
     End Sub
 
@@ -78,44 +78,64 @@ Public Class EarningsTypes
     End Property
 
     ''' <summary>
-    ''' Options can be changed only where they can be kept.
+    ''' The saved row with this description, else a new detached one with it.
     ''' </summary>
-    Public ReadOnly Property AllowTemporaryChanges() As Boolean
-        Get
-            Return Not mReadOnly
-        End Get
-    End Property
-
-    ''' <summary>
-    ''' The saved type with this description, or a new detached one without options.
-    ''' </summary>
-    Public Function GetRow(ByVal Desc As String) As UserDataSet.EarnTypesDataTableRow
-        For Each Row As UserDataSet.EarnTypesDataTableRow In mTable
-            If Row.Description = Desc Then Return Row
+    Protected Function FindRow(ByVal Desc As String) As DataRow
+        For Each Row As DataRow In mTable.Rows
+            If CStr(Row("Description")) = Desc Then Return Row
         Next
-        Dim NewRow As UserDataSet.EarnTypesDataTableRow = mTable.NewEarnTypesDataTableRow
-        NewRow.Description = Desc
+        Dim NewRow As DataRow = mTable.NewRow
+        NewRow("Description") = Desc
         Return NewRow
     End Function
 
     ''' <summary>
-    ''' Saves a new type; a type already saved or without a description is left alone.
+    ''' Saves a new row; one already saved or without a description is left alone.
     ''' </summary>
-    Public Sub Add(ByVal Row As UserDataSet.EarnTypesDataTableRow)
-        If Row.RowState <> DataRowState.Detached OrElse Row.Description = "" Then Return
-        mTable.AddEarnTypesDataTableRow(Row)
-        mList.Add(Row.Description)
+    Protected Sub AddRow(ByVal Row As DataRow)
+        If Row.RowState <> DataRowState.Detached OrElse CStr(Row("Description")) = "" Then Return
+        mTable.Rows.Add(Row)
+        mList.Add(CStr(Row("Description")))
     End Sub
 
     Public Sub Remove(ByVal Desc As String)
-        Dim Row As UserDataSet.EarnTypesDataTableRow = GetRow(Desc)
-        If Row.RowState <> DataRowState.Detached Then mTable.RemoveEarnTypesDataTableRow(Row)
+        Dim Row As DataRow = FindRow(Desc)
+        If Row.RowState <> DataRowState.Detached Then mTable.Rows.Remove(Row)
         mList.Remove(Desc)
     End Sub
 
     Public Sub Clear()
         mTable.Clear()
         mList.Clear()
+    End Sub
+End Class
+
+''' <summary>
+''' Saved earnings types: each description with its options (imputed, plan and tax exclusions,
+''' flat rates).
+''' </summary>
+Public Class EarningsTypes
+    Inherits UserDataList
+
+    Friend Sub New(ByVal Table As UserDataSet.EarnTypesDataTableDataTable, ByVal IsReadOnly As Boolean)
+        MyBase.New(Table, IsReadOnly)
+    End Sub
+
+    ''' <summary>
+    ''' Options can be changed only where they can be kept.
+    ''' </summary>
+    Public ReadOnly Property AllowTemporaryChanges() As Boolean
+        Get
+            Return Not IsReadOnly
+        End Get
+    End Property
+
+    Public Function GetRow(ByVal Desc As String) As UserDataSet.EarnTypesDataTableRow
+        Return CType(FindRow(Desc), UserDataSet.EarnTypesDataTableRow)
+    End Function
+
+    Public Sub Add(ByVal Row As UserDataSet.EarnTypesDataTableRow)
+        AddRow(Row)
     End Sub
 
     Public Function HasFlags(ByVal Row As UserDataSet.EarnTypesDataTableRow) As Boolean
@@ -163,59 +183,17 @@ End Class
 ''' Saved after-tax deduction descriptions.
 ''' </summary>
 Public Class Deductions
-    Private mTable As UserDataSet.DedDescDataTableDataTable
-    Private mReadOnly As Boolean
-    Private mList As New AutoCompleteStringCollection
+    Inherits UserDataList
 
     Friend Sub New(ByVal Table As UserDataSet.DedDescDataTableDataTable, ByVal IsReadOnly As Boolean)
-        mTable = Table
-        mReadOnly = IsReadOnly
-        For Each Row As UserDataSet.DedDescDataTableRow In mTable
-            mList.Add(Row.Description)
-        Next
+        MyBase.New(Table, IsReadOnly)
     End Sub
 
-    Public ReadOnly Property AutoCompleteList() As AutoCompleteStringCollection
-        Get
-            Return mList
-        End Get
-    End Property
-
-    Public ReadOnly Property IsReadOnly() As Boolean
-        Get
-            Return mReadOnly
-        End Get
-    End Property
-
-    ''' <summary>
-    ''' The saved description, or a new detached one.
-    ''' </summary>
     Public Function GetRow(ByVal Desc As String) As UserDataSet.DedDescDataTableRow
-        For Each Row As UserDataSet.DedDescDataTableRow In mTable
-            If Row.Description = Desc Then Return Row
-        Next
-        Dim NewRow As UserDataSet.DedDescDataTableRow = mTable.NewDedDescDataTableRow
-        NewRow.Description = Desc
-        Return NewRow
+        Return CType(FindRow(Desc), UserDataSet.DedDescDataTableRow)
     End Function
 
-    ''' <summary>
-    ''' Saves a new description; one already saved or empty is left alone.
-    ''' </summary>
     Public Sub Add(ByVal Row As UserDataSet.DedDescDataTableRow)
-        If Row.RowState <> DataRowState.Detached OrElse Row.Description = "" Then Return
-        mTable.AddDedDescDataTableRow(Row)
-        mList.Add(Row.Description)
-    End Sub
-
-    Public Sub Remove(ByVal Desc As String)
-        Dim Row As UserDataSet.DedDescDataTableRow = GetRow(Desc)
-        If Row.RowState <> DataRowState.Detached Then mTable.RemoveDedDescDataTableRow(Row)
-        mList.Remove(Desc)
-    End Sub
-
-    Public Sub Clear()
-        mTable.Clear()
-        mList.Clear()
+        AddRow(Row)
     End Sub
 End Class
