@@ -240,6 +240,7 @@ Partial Public Class PayBreeze
             ' The form is cleared before filling, so values from the previous employee do not
             ' carry over.
             DoReset()
+            Do While mPrevLine = "" OrElse mPrevLine(0) = "0" : mPrevLine = LineInput(mInFileNum) : Loop
             Do While mPrevLine <> ""
                 Dim arr() As String, amt As Double
                 arr = mPrevLine.Split(vbTab)

@@ -289,9 +289,6 @@ Partial Public Class PayBreeze
         My.Computer.Clipboard.Clear()
         CaptureScreen()
         My.Computer.Clipboard.SetImage(memoryImage)
-        ' The image is disposed after SetImage returns, so it cannot be printed again without a
-        ' new capture.
-        memoryImage.Dispose()
     End Sub
 
     Private Sub CaptureScreen()

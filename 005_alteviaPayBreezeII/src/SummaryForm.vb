@@ -23,6 +23,8 @@ Public Class SummaryForm
         PrintPreviewControl1.Document = My.Forms.PayBreeze.SummaryEarnStatementPrintDocument
     End Sub
     Private Sub PrintToolStripButton_Click(sender As System.Object, e As System.EventArgs) Handles PrintToolStripButton.Click
+        ' The preview leaves its own controller on the document; print through the default one.
+        PrintPreviewControl1.Document.PrintController = New PrintControllerWithStatusDialog(New Printing.StandardPrintController)
         PrintPreviewControl1.Document.Print()
     End Sub
     Private Sub Zoom(ByVal sender As Object, ByVal e As EventArgs)

@@ -109,7 +109,7 @@ Public Class pbUIUserControl
         Get
             'Must implement IPrompt Type
             Select Case mPrompt.Type
-                Case pbPromptType.PickList
+                Case pbPromptType.AllowanceSelectLine, pbPromptType.AllowanceBooleanLine, pbPromptType.AllowanceAmount
                     If mPrompt.SubType = pbPromptSubType.Currency Then
                         ' Currency values are shown with grouping and two decimals, for example
                         ' 1234.5 becomes "1,234.50".
@@ -144,7 +144,7 @@ Public Class pbUIUserControl
         End Get
         Set(ByVal value As String)
             Select Case mPrompt.Type
-                Case pbPromptType.PickList
+                Case pbPromptType.AllowanceSelectLine, pbPromptType.AllowanceBooleanLine, pbPromptType.AllowanceAmount
                     If mPrompt.SubType = pbPromptSubType.Currency Then
                         CType(Me, pbAmount).AmtPbNumTextBox.Text = value
 
@@ -189,7 +189,7 @@ Public Class pbUIUserControl
     ''' </summary>
     Public Overridable Sub Reset()
         Select Case mPrompt.Type
-            Case pbPromptType.PickList
+            Case pbPromptType.AllowanceSelectLine, pbPromptType.AllowanceBooleanLine, pbPromptType.AllowanceAmount
                 If mPrompt.SubType = pbPromptSubType.Currency Then
                     CType(Me, pbAmount).AmtPbNumTextBox.Text = ""
                 Else
