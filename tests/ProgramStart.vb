@@ -9,7 +9,9 @@ Friend Module ProgramStart
     ''' The main window's constructor runs pbGlobal.Main (the licence check, which finds no licence
     ''' file and runs in demo mode, the engine, the states, the payer) and Show runs its Load. The
     ''' demo notice shows once a day, so today is recorded as shown. The program's global lists
-    ''' are emptied first, as at a fresh start.
+    ''' are emptied first, as at a fresh start. The window is the program's default instance
+    ''' (My.Forms.PayBreeze), as OnCreateMainForm makes it, so forms that reach the main window
+    ''' through My.Forms find this one.
     ''' </summary>
     Friend Function StartMainWindow() As altevia.PayBreezeII.PayBreeze
         altevia.PayBreezeII.My.MySettings.Default.DemoMsgDate = DateString
@@ -18,7 +20,7 @@ Friend Module ProgramStart
         pbGlobal.gDedLines.Clear()
         pbGlobal.gCalcDedLines.Clear()
         pbGlobal.gPreTaxPlans.Clear()
-        Dim Main As New altevia.PayBreezeII.PayBreeze
+        Dim Main As altevia.PayBreezeII.PayBreeze = altevia.PayBreezeII.My.MyProject.Forms.PayBreeze
         Main.Show()
         Application.DoEvents()
         Return Main

@@ -105,10 +105,10 @@ Partial Friend Class EarnOpt
         Dim LRef As pbEarnLine
         LRef = gEarnLines.Item(Index)
         With LRef
-            ' The row is looked up by DescLabel.Text before that label is set below. If no row is
-            ' found, the dialog closes without loading.
+            ' A line without a row gets the one for its description. If no row is found, the
+            ' dialog closes without loading.
             If LRef.CurrentDataRow Is Nothing Then
-                LRef.CurrentDataRow = gEarnTypes.GetRow(DescLabel.Text)
+                LRef.CurrentDataRow = gEarnTypes.GetRow(.DescTextBox.Text)
                 If LRef.CurrentDataRow Is Nothing Then
                     Me.Close()
                     Exit Sub

@@ -70,8 +70,6 @@ Partial Public Class GroupLife
 
         If Me.CoveragePbNumTextBox.DoubleValue = 0R Then
             Exit Sub
-        ElseIf Me.AnnualContributionPbNumTextBox.DoubleValue = 0R Then
-            Exit Sub
         End If
 
         ' Rates and AgeListBox items are filled in the same order, so the list index selects the

@@ -210,7 +210,8 @@ Friend Class pbEval
         If stringAmount = "" Then
             Return "0"
         End If
-        Return stringAmount
+        ' The gross box shows currency ("$1,000.00"), which the math patterns cannot read.
+        Return CDbl(stringAmount).ToString
     End Function
 
     Private Function DoHours(ByVal m As Match) As String

@@ -189,7 +189,7 @@ Public Class pbUIUserControl
     ''' </summary>
     Public Overridable Sub Reset()
         Select Case mPrompt.Type
-            Case pbPromptType.PickList
+            Case pbPromptType.AllowanceBooleanLine, pbPromptType.AllowanceAmount, pbPromptType.AllowanceSelectLine
                 If mPrompt.SubType = pbPromptSubType.Currency Then
                     CType(Me, pbAmount).AmtPbNumTextBox.Text = ""
                 Else

@@ -1,0 +1,205 @@
+Imports System.Windows.Forms
+Imports altevia.PayBreezeII
+Imports Xunit
+
+''' <summary>
+''' The calculators and viewers the main window opens, each run from its place there on a paycheck.
+''' </summary>
+Public Class CalculatorTests
+    ''' <summary>
+    ''' Starts the main window with one biweekly earnings line of 40 hours at 25.00.
+    ''' </summary>
+    Private Shared Function StartWithPaycheck() As altevia.PayBreezeII.PayBreeze
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartMainWindow()
+        Main.PeriodComboBox.SelectedIndex = Altevia.TaxEngine.pbInterfaces.pbPeriodWorked.BiWeekly
+        Dim Line As pbEarnLine = pbGlobal.gEarnLines(0)
+        Line.DescTextBox.Text = "Regular"
+        Line.HoursPbNumTextBox.Text = "40"
+        Line.RatePbNumTextBox.Text = "25.00"
+        Application.DoEvents()
+        Return Main
+    End Function
+
+    Private Shared Function Field(ByVal Obj As Object, ByVal Name As String) As Object
+        Return Obj.GetType.GetField(Name, Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Obj)
+    End Function
+
+    <Fact>
+    Public Sub W4TableRowForTheCurrentAllowancesIsTheFederalWithholding()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            For Each Prompt As Control In Main.FedFlowLayoutPanel.Controls
+                If TypeOf Prompt Is pbAllowances Then DirectCast(Prompt, pbAllowances).AllowNumericUpDown.Value = 2
+            Next
+            Dim Rows As New Dictionary(Of Integer, Double)
+            WhenShown(Of W4)(Sub(Dlg)
+                                 WhenShown(Of PrintPreviewDialog)(Sub(Preview)
+                                                                     For Each Grp As Object In DirectCast(Field(Dlg, "W4Report"), IEnumerable)
+                                                                         If Field(Grp, "Name").ToString = "Federal" AndAlso Field(Grp, "StatusCode").ToString = "S" Then
+                                                                             For Each Row As Object In DirectCast(Field(Grp, "Amounts"), IEnumerable)
+                                                                                 Rows(CInt(Field(Row, "Allow1"))) = CDbl(Field(Row, "Tax"))
+                                                                             Next
+                                                                         End If
+                                                                     Next
+                                                                     Preview.Close()
+                                                                 End Sub, Sub() Dlg.CalculateButton.PerformClick())
+                                 Dlg.Close()
+                             End Sub, Sub() Main.W4ToolStripButton.PerformClick())
+            ' 26,000 - 2 x 4,300 = 17,400: 1,300 x 10% = 130, / 26
+            Assert.Equal(5.0, Main.FedWHPbRWResults.ValueTextBox.DoubleValue)
+            Assert.Equal(Main.FedWHPbRWResults.ValueTextBox.DoubleValue, Rows(2))
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    Private Shared Sub Invoke(ByVal Obj As Object, ByVal Name As String, ByVal ParamArray Args() As Object)
+        Obj.GetType.GetMethod(Name, Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Obj, Args)
+    End Sub
+
+    <Fact>
+    Public Sub EarnOptExclusionFromFederalWithholdingLowersFederalTaxableEarnings()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            Dim Line As pbEarnLine = pbGlobal.gEarnLines(1)
+            Line.DescTextBox.Text = "Calc test tips"
+            Line.RatePbNumTextBox.Text = "200.00"
+            Application.DoEvents()
+            Assert.Equal(1200.0, pbGlobal.gEngine.FedWHTaxableEarn)
+            WhenShown(Of EarnOpt)(Sub(Dlg)
+                                      Dlg.FedCheckedListBox.SetItemChecked(0, True)
+                                      Dlg.CloseButton.PerformClick()
+                                  End Sub, Sub() Invoke(Main, "OnEarnOptDialogRequested", Line.OptLabel, EventArgs.Empty))
+            Assert.Equal(1000.0, pbGlobal.gEngine.FedWHTaxableEarn)
+            Assert.Equal("Yes", Line.OptLabel.Text)
+            Assert.True(pbGlobal.gEarnTypes.GetRow("Calc test tips").FedXWH)
+        Finally
+            pbGlobal.gEarnTypes.Remove("Calc test tips")
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EarnOptNextToAnEmptyLineLeavesThePreviousTypeAlone()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            Dim Line As pbEarnLine = pbGlobal.gEarnLines(1)
+            Line.DescTextBox.Text = "Calc test next"
+            Line.RatePbNumTextBox.Text = "5"
+            WhenShown(Of EarnOpt)(Sub(Dlg)
+                                      Dlg.NextButton.PerformClick()
+                                      Dlg.ImputedCheckBox.Checked = True
+                                      Dlg.CloseButton.PerformClick()
+                                  End Sub, Sub() Invoke(Main, "OnEarnOptDialogRequested", Line.OptLabel, EventArgs.Empty))
+            Assert.False(pbGlobal.gEarnTypes.GetRow("Calc test next").IsImputed)
+        Finally
+            pbGlobal.gEarnTypes.Remove("Calc test next")
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DeleteEarningsTypesRemovesASavedType()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            pbGlobal.gEarnLines(1).DescTextBox.Text = "Calc test delete"
+            pbGlobal.gEarnLines(1).RatePbNumTextBox.Text = "5"
+            Application.DoEvents()
+            Assert.Contains("Calc test delete", pbGlobal.gEarnTypes.AutoCompleteList.Cast(Of String))
+            WhenShown(Of EarnTypeDelete)(Sub(Dlg)
+                                             Dlg.DescCheckedListBox.SetItemChecked(Dlg.DescCheckedListBox.Items.IndexOf("Calc test delete"), True)
+                                             Dlg.DeleteButton.PerformClick()
+                                             Dlg.CloseButton.PerformClick()
+                                         End Sub, Sub() Main.DeleteEarningsTypesToolStripMenuItem.PerformClick())
+            Assert.DoesNotContain("Calc test delete", pbGlobal.gEarnTypes.AutoCompleteList.Cast(Of String))
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GroupLifeImputesTheCoverageCostForTheAge()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            Dim Line As pbEarnLine = pbGlobal.gEarnLines(1)
+            Line.DescTextBox.Text = "Calc test life"
+            WhenShown(Of GroupLife)(Sub(Dlg)
+                                        Dlg.CoveragePbNumTextBox.Text = "150000"
+                                        Dlg.AgeListBox.SelectedIndex = 4
+                                        Dlg.OK_Button.PerformClick()
+                                    End Sub, Sub() Invoke(Line.RatePbNumTextBox, "OnKeyPress", New KeyPressEventArgs(Chr(7))))
+            ' (150,000 - 50,000) / 1,000 x 0.10 x 12 = 120 a year, / 26
+            Assert.Equal(4.62, Line.Earnline.Amount)
+            Assert.Equal("1.00", Line.HoursPbNumTextBox.Text)
+        Finally
+            pbGlobal.gEarnTypes.Remove("Calc test life")
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EqualsInANumberBoxEvaluatesALineReference()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            Dim Line As pbEarnLine = pbGlobal.gEarnLines(1)
+            Line.DescTextBox.Text = "Calc test eval"
+            WhenShown(Of EvalForm)(Sub(Dlg)
+                                       Dlg.EvalTextBox.Text = "G1*1.5/40"
+                                       Dlg.OK_Button.PerformClick()
+                                   End Sub, Sub() Invoke(Line.RatePbNumTextBox, "OnKeyPress", New KeyPressEventArgs("="c)))
+            Assert.Equal(37.5, Line.RatePbNumTextBox.DoubleValue)
+        Finally
+            pbGlobal.gEarnTypes.Remove("Calc test eval")
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FederalTaxTablesShowTheFederalTableLines()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            Main.FederalTaxTablesToolStripMenuItem.PerformClick()
+            Dim Viewer As TaxTableViewer = Application.OpenForms.OfType(Of TaxTableViewer).Single
+            For Each L As String In pbGlobal.gEngine.FedTaxObj.ViewTaxTables
+                Assert.Contains(L, Viewer.ResultsRichTextBox.Text)
+            Next
+            Assert.StartsWith("** Federal", Viewer.ResultsRichTextBox.Text)
+            Viewer.Close()
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LockingNetPayHigherGrossesTheEarningsUp()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            Dim Box As TextBox = Main.NetPayPbRWResults.ValueTextBox
+            Box.Focus()
+            Application.DoEvents()
+            Box.Text = "1000.00"
+            Main.LockToolStripButton.PerformClick()
+            Application.DoEvents()
+            Assert.Equal(1000.0, pbGlobal.gEngine.NetPay, 2)
+            Assert.True(pbGlobal.gEngine.Earnings.TotalEarnings > 1000)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ResetFormClearsThePaycheckAndRestoresTheAllowances()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            Dim Allowances As pbAllowances = Main.FedFlowLayoutPanel.Controls.OfType(Of pbAllowances).Single
+            Allowances.AllowNumericUpDown.Value = 2
+            Main.ResetFormToolStripMenuItem.PerformClick()
+            Assert.Equal(0.0, pbGlobal.gEngine.Earnings.TotalEarnings)
+            Assert.Equal("", pbGlobal.gEarnLines(0).HoursPbNumTextBox.Text)
+            Assert.Equal(0D, Allowances.AllowNumericUpDown.Value)
+            Assert.Equal(0.0, Main.NetPayPbRWResults.ValueTextBox.DoubleValue)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+End Class
