@@ -24,13 +24,18 @@ Public Class CalculatorTests
         Return Obj.GetType.GetField(Name, Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Obj)
     End Function
 
+    ''' <summary>
+    ''' Runs a private or protected method, as a click or key the program handles would.
+    ''' </summary>
+    Private Shared Sub Invoke(ByVal Obj As Object, ByVal Name As String, ByVal ParamArray Args() As Object)
+        Obj.GetType.GetMethod(Name, Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Obj, Args)
+    End Sub
+
     <Fact>
     Public Sub W4TableRowForTheCurrentAllowancesIsTheFederalWithholding()
         Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
         Try
-            For Each Prompt As Control In Main.FedFlowLayoutPanel.Controls
-                If TypeOf Prompt Is pbAllowances Then DirectCast(Prompt, pbAllowances).AllowNumericUpDown.Value = 2
-            Next
+            Main.FedFlowLayoutPanel.Controls.OfType(Of pbAllowances).Single.AllowNumericUpDown.Value = 2
             Dim Rows As New Dictionary(Of Integer, Double)
             WhenShown(Of W4)(Sub(Dlg)
                                  WhenShown(Of PrintPreviewDialog)(Sub(Preview)
@@ -51,10 +56,6 @@ Public Class CalculatorTests
         Finally
             Main.Close()
         End Try
-    End Sub
-
-    Private Shared Sub Invoke(ByVal Obj As Object, ByVal Name As String, ByVal ParamArray Args() As Object)
-        Obj.GetType.GetMethod(Name, Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Obj, Args)
     End Sub
 
     <Fact>
@@ -155,16 +156,19 @@ Public Class CalculatorTests
     End Sub
 
     <Fact>
-    Public Sub FederalTaxTablesShowTheFederalTableLines()
+    Public Sub FederalTaxTablesShowAndCopyTheFederalTableLines()
         Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
         Try
             Main.FederalTaxTablesToolStripMenuItem.PerformClick()
             Dim Viewer As TaxTableViewer = Application.OpenForms.OfType(Of TaxTableViewer).Single
-            For Each L As String In pbGlobal.gEngine.FedTaxObj.ViewTaxTables
-                Assert.Contains(L, Viewer.ResultsRichTextBox.Text)
-            Next
-            Assert.StartsWith("** Federal", Viewer.ResultsRichTextBox.Text)
+            Clipboard.Clear()
+            Viewer.CopyToolStripButton.PerformClick()
+            Dim Copied As String = Clipboard.GetText
             Viewer.Close()
+            Assert.StartsWith("** Federal", Copied)
+            For Each L As String In pbGlobal.gEngine.FedTaxObj.ViewTaxTables
+                Assert.Contains(L, Copied)
+            Next
         Finally
             Main.Close()
         End Try
@@ -177,11 +181,16 @@ Public Class CalculatorTests
             Dim Box As TextBox = Main.NetPayPbRWResults.ValueTextBox
             Box.Focus()
             Application.DoEvents()
-            Box.Text = "1000.00"
             Main.LockToolStripButton.PerformClick()
+            Box.Text = "1000.00"
             Application.DoEvents()
+            Assert.True(pbGlobal.gEngine.NetPayLocked)
+            Assert.Equal("Un-Lock", Main.LockToolStripButton.Text)
             Assert.Equal(1000.0, pbGlobal.gEngine.NetPay, 2)
-            Assert.True(pbGlobal.gEngine.Earnings.TotalEarnings > 1000)
+            Dim GrossUp As pbEarnLine = pbGlobal.gEarnLines(1)
+            Assert.Equal(altevia.PayBreezeII.My.MySettings.Default.GrossUpLineDesc, GrossUp.DescTextBox.Text)
+            Assert.True(GrossUp.Earnline.Amount > 0)
+            Assert.Equal(1000.0 + GrossUp.Earnline.Amount, pbGlobal.gEngine.Earnings.TotalEarnings, 2)
         Finally
             Main.Close()
         End Try
@@ -198,6 +207,57 @@ Public Class CalculatorTests
             Assert.Equal("", pbGlobal.gEarnLines(0).HoursPbNumTextBox.Text)
             Assert.Equal(0D, Allowances.AllowNumericUpDown.Value)
             Assert.Equal(0.0, Main.NetPayPbRWResults.ValueTextBox.DoubleValue)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheEditionInTheBundledScriptFont()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartMainWindow()
+        Try
+            Dim Edition As String = ""
+            WhenShown(Of PbAbout)(Sub(About)
+                                      ' A garbage collection while the box is open leaves its script font drawable.
+                                      GC.Collect()
+                                      GC.WaitForPendingFinalizers()
+                                      About.Label1.Refresh()
+                                      Edition = About.EditionLabel.Text
+                                      About.OkButton.PerformClick()
+                                  End Sub, Sub() Main.AboutPayBreezeIIToolStripMenuItem.PerformClick())
+            Assert.Equal("Edition: " & pbGlobal.RegionIdStr & "; Tax Table Revision: 2026-01", Edition)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DumpTaxTablesShowsTheCheckedTablesWithTheirSupplementalRate()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            WhenShown(Of DumpTaxTables)(Sub(Dlg)
+                                            Dlg.StatesCheckedListBox.SetItemChecked(0, True)
+                                            Dlg.OK_Button.PerformClick()
+                                        End Sub, Sub() Main.DumpTaxTablesToolStripMenuItem.PerformClick())
+            Dim Viewer As TaxTableViewer = Application.OpenForms.OfType(Of TaxTableViewer).Single
+            Dim Text As String = Viewer.ResultsRichTextBox.Text
+            Viewer.Close()
+            Assert.Contains("** Federal", Text)
+            Assert.Contains("Supplemental Rate: 22%", Text)
+            Assert.Contains("Over $16,100.00: $0.00 plus 10%", Text)
+            Assert.DoesNotContain("** California", Text)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HelpContentsShowsTheHelpPageBesideTheProgram()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartMainWindow()
+        Try
+            Main.ContentsToolStripMenuItem.PerformClick()
+            Assert.Equal(altevia.PayBreezeII.My.MyProject.Application.Info.DirectoryPath & "\PBNetHelp\Index.html", Main.PBHelpProvider.HelpNamespace)
+            Assert.Contains("<title>PayBreeze II Help</title>", IO.File.ReadAllText(Main.PBHelpProvider.HelpNamespace))
         Finally
             Main.Close()
         End Try

@@ -273,7 +273,7 @@ Partial Public Class PayBreeze
             End If
             ' Supplemental Rates
             If sObj.DeftSupRate = 0 Then strSupRate = "None defined." _
-            Else strSupRate = String.Format("{0}%", sObj.DeftSupRate)
+            Else strSupRate = String.Format("{0}%", sObj.DeftSupRate * 100)
             TaxTableLines.Add("Supplemental Rate: " & strSupRate)
             ' The bonus rate is listed only when it differs from the supplemental rate.
             If sObj.DeftSupRate <> sObj.BonusRate Then

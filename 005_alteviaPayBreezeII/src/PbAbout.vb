@@ -3,6 +3,10 @@ Option Compare Text
 Imports System.Drawing.Text
 
 Public NotInheritable Class PbAbout
+    ''' <summary>
+    ''' Holds the bundled script font; a field, so its family stays valid while Label1 draws with it.
+    ''' </summary>
+    Private pfcDir As New System.Drawing.Text.PrivateFontCollection
 
     ''' <summary>
     ''' Option Compare Text makes this name match case-insensitive.
@@ -34,7 +38,6 @@ Public NotInheritable Class PbAbout
         If Not FontExists("Brush Script MT") Then
             ' Brush Script font is not installed in this system.  If the font file is included in
             ' this application's directory then we can bring it in.
-            Dim pfcDir As New System.Drawing.Text.PrivateFontCollection
             Dim FontFile As String = My.Application.Info.DirectoryPath & "\BRUSHSCI.TTF"
             If IO.File.Exists(FontFile) Then
                 pfcDir.AddFontFile(FontFile)

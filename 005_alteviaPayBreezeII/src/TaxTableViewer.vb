@@ -84,7 +84,7 @@ Public Class TaxTableViewer
 
     Private Sub CopyToolStripButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopyToolStripButton.Click
         'Copy the output to the clipboard.
-        ResultsRichTextBox.SelectAll()
+        ResultsRichTextBox.Select(0, ResultsRichTextBox.TextLength)
         ResultsRichTextBox.Copy()
         ' Clears the select-all so the text is not left highlighted.
         ResultsRichTextBox.Select(0, 0)
