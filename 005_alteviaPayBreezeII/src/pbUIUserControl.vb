@@ -189,6 +189,8 @@ Public Class pbUIUserControl
     ''' </summary>
     Public Overridable Sub Reset()
         Select Case mPrompt.Type
+            ' The allowance prompts, which are pbAllowances or pbAmount; status pick lists (PickList
+            ' is CodeDesc) are reset below.
             Case pbPromptType.AllowanceBooleanLine, pbPromptType.AllowanceAmount, pbPromptType.AllowanceSelectLine
                 If mPrompt.SubType = pbPromptSubType.Currency Then
                     CType(Me, pbAmount).AmtPbNumTextBox.Text = ""
