@@ -173,8 +173,6 @@ Public Class OutputTests
     <Fact>
     Public Sub MemAddSumsThePaychecksAndMemDisplayPrintsTheSummary()
         Dim Main As altevia.PayBreezeII.PayBreeze = StartMainWindow()
-        ' Summary and SummaryForm read the main window as the program makes it, its default instance.
-        altevia.PayBreezeII.My.MyProject.Forms.m_PayBreeze = Main
         Dim Pdfs As Integer = PdfCount()
         Dim Taxes As New List(Of Double)
         Dim AddTaxes As Action = Sub()
