@@ -32,9 +32,10 @@ Public Class ProgramStartTests
             Assert.Equal(38.08, Engine.FedWH)
             Assert.Equal(62.0, Engine.FedSSTax)
             Assert.Equal(14.5, Engine.FedMediCareTax)
+            Assert.Equal(1000.0, Main.TotEarnPbROResults.ValueTextBox.DoubleValue)
             Assert.Equal(Engine.FedWH, Main.FedWHPbRWResults.ValueTextBox.DoubleValue)
             Assert.Equal(Engine.StWH, Main.StWHPbRWResults.ValueTextBox.DoubleValue)
-            Assert.Equal(Engine.NetPay, Main.NetPayPbRWResults.ValueTextBox.DoubleValue)
+            Assert.Equal(Engine.NetPay, Main.NetPayPbRWResults.ValueTextBox.DoubleValue, 2)
             Assert.Equal(1000 - 38.08 - 62 - 14.5 - Engine.StWH - Engine.StLocTax1Tax, Engine.NetPay, 2)
         Finally
             Main.Close()

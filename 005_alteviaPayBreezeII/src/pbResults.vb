@@ -38,6 +38,11 @@ Public Class pbResults
                                 BS, _
                                 Prop, True, _
                                 DataSourceUpdateMode.Never, "0.00", "C")
+        ' Mono's binding neither applies the format string (nor parses currency text back) nor
+        ' re-reads a nested property such as Earnings.TotalEarnings when the source resets: amounts
+        ' show as plain two-decimal numbers and every reset re-reads the value.
+        AddHandler mBinding.Format, Sub(sender As Object, e As ConvertEventArgs) If TypeOf e.Value Is Double Then e.Value = Format(e.Value, "0.00")
+        AddHandler BS.ListChanged, Sub() mBinding.ReadValue()
         ValueTextBox.DataBindings.Add(mBinding)
         mProp = Prop
 
