@@ -17,12 +17,7 @@ Public Class Analyse401Tests
             .Apply401kLimits = True
         End With
         pbGlobal.gPayee.Catchup401Elegible = False
-        Dim Main As altevia.PayBreezeII.PayBreeze = StartMainWindow()
-        Main.PeriodComboBox.SelectedIndex = Altevia.TaxEngine.pbInterfaces.pbPeriodWorked.BiWeekly
-        pbGlobal.gEarnLines(0).HoursPbNumTextBox.Text = "80"
-        pbGlobal.gEarnLines(0).RatePbNumTextBox.Text = "25.00"
-        Application.DoEvents()
-        Return Main
+        Return ProgramStart.StartWithPaycheck("80")
     End Function
 
     ''' <summary>

@@ -9,17 +9,6 @@ Public Class CalculatorTests
     ''' <summary>
     ''' Starts the main window with one biweekly earnings line of 40 hours at 25.00.
     ''' </summary>
-    Private Shared Function StartWithPaycheck() As altevia.PayBreezeII.PayBreeze
-        Dim Main As altevia.PayBreezeII.PayBreeze = StartMainWindow()
-        Main.PeriodComboBox.SelectedIndex = Altevia.TaxEngine.pbInterfaces.pbPeriodWorked.BiWeekly
-        Dim Line As pbEarnLine = pbGlobal.gEarnLines(0)
-        Line.DescTextBox.Text = "Regular"
-        Line.HoursPbNumTextBox.Text = "40"
-        Line.RatePbNumTextBox.Text = "25.00"
-        Application.DoEvents()
-        Return Main
-    End Function
-
     Private Shared Function Field(ByVal Obj As Object, ByVal Name As String) As Object
         Return Obj.GetType.GetField(Name, Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Obj)
     End Function

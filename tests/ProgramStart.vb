@@ -27,6 +27,21 @@ Friend Module ProgramStart
     End Function
 
     ''' <summary>
+    ''' Starts the main window and types a bi-weekly paycheck on its first earnings line: Hours at
+    ''' 25.00.
+    ''' </summary>
+    Friend Function StartWithPaycheck(Optional ByVal Hours As String = "40") As altevia.PayBreezeII.PayBreeze
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartMainWindow()
+        Main.PeriodComboBox.SelectedIndex = Altevia.TaxEngine.pbInterfaces.pbPeriodWorked.BiWeekly
+        Dim Line As pbEarnLine = pbGlobal.gEarnLines(0)
+        Line.DescTextBox.Text = "Regular"
+        Line.HoursPbNumTextBox.Text = Hours
+        Line.RatePbNumTextBox.Text = "25.00"
+        Application.DoEvents()
+        Return Main
+    End Function
+
+    ''' <summary>
     ''' Runs Opener, which shows a form of type T modally, and hands that form to Answer once it is
     ''' open; Answer closes it.
     ''' </summary>

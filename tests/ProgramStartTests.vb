@@ -18,14 +18,8 @@ Public Class ProgramStartTests
 
     <Fact>
     Public Sub MainWindowCalculatesAPaycheckAsEarningsAreTyped()
-        Dim Main As altevia.PayBreezeII.PayBreeze = StartMainWindow()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
         Try
-            Main.PeriodComboBox.SelectedIndex = Altevia.TaxEngine.pbInterfaces.pbPeriodWorked.BiWeekly
-            Dim Line As pbEarnLine = pbGlobal.gEarnLines(0)
-            Line.DescTextBox.Text = "Regular"
-            Line.HoursPbNumTextBox.Text = "40"
-            Line.RatePbNumTextBox.Text = "25.00"
-            Application.DoEvents()
             Dim Engine = pbGlobal.gEngine
             Assert.Equal(1000.0, Engine.Earnings.TotalEarnings)
             ' 26,000 a year single: (26,000 - 16,100) x 10% = 990, / 26
