@@ -37,6 +37,26 @@ Friend Module Catalog26Support
     Friend Function NewAddedWHPrompt() As alteviaPrompt
         Return NewPrompt(pbPromptType.AddWH, pbPromptSubType.Currency, pbPromptValueType.Currency, "Added W/H", 0.0)
     End Function
+
+    ''' <summary>
+    ''' A pick-list prompt (status-type) with an empty pick list to fill.
+    ''' </summary>
+    Friend Function NewPickListPrompt(ByVal Desc As String, ByVal ValueType As pbPromptValueType, ByVal DeftValue As String) As alteviaPrompt
+        Dim Prompt As alteviaPrompt = NewPrompt(pbPromptType.TaxStatus, 0, ValueType, Desc, DeftValue)
+        Prompt.PickList = New alteviaPickList
+        Return Prompt
+    End Function
+
+    ''' <summary>
+    ''' 0 to 99 allowances, each worth AssocValue as SubType says.
+    ''' </summary>
+    Friend Function NewAllowancesPrompt(ByVal SubType As pbPromptSubType, ByVal AssocValue As Double) As alteviaPrompt
+        Dim Allowances As alteviaPrompt = NewPrompt(pbPromptType.BracketNum, SubType, pbPromptValueType.Integer, "Allowances", 0)
+        Allowances.AssocValue = AssocValue
+        Allowances.LowerBound = 0
+        Allowances.UpperBound = 99
+        Return Allowances
+    End Function
 End Module
 
 ''' <summary>
@@ -65,16 +85,11 @@ Public Class Federal26
         mEmperTaxDecs = New alteviaTaxDescriptions
 
         Dim WH As New alteviaTaxDescription(pbTaxType.Withholding, "Fed WH", "Federal Withholding", pbExclude.pbWithHoldingStatus)
-        Dim Status As alteviaPrompt = NewPrompt(pbPromptType.TaxStatus, 0, pbPromptValueType.Integer, "Status", "S")
-        Status.PickList = New alteviaPickList
+        Dim Status As alteviaPrompt = NewPickListPrompt("Status", pbPromptValueType.Integer, "S")
         Status.PickList.Add("S", "Single", 0, 0)
         Status.PickList.Add("M", "Married", 0, 1)
         WH.UIPrompts.Add(Status)
-        Dim Allowances As alteviaPrompt = NewPrompt(pbPromptType.BracketNum, pbPromptSubType.TimesAssocValue, pbPromptValueType.Integer, "Allowances", 0)
-        Allowances.AssocValue = 4300
-        Allowances.LowerBound = 0
-        Allowances.UpperBound = 99
-        WH.UIPrompts.Add(Allowances)
+        WH.UIPrompts.Add(NewAllowancesPrompt(pbPromptSubType.TimesAssocValue, 4300))
         WH.UIPrompts.Add(NewAddedWHPrompt())
         Dim WHDef As New alteviaTaxDefinition("Federal Withholding", pbTaxRateType.Bracketed, New alteviaPreTaxRecognizer(True))
         WHDef.TaxTables.Add(NewTable("Single", New Double() {0, 16100, 28500, 66500, 121800, 217875, 272325, 656700}, _
@@ -86,8 +101,7 @@ Public Class Federal26
 
         Dim FicaRec As New alteviaPreTaxRecognizer(pbPreTaxType.Plan125, pbPreTaxType.PlanHSA, pbPreTaxType.DP_HSA, pbPreTaxType.DP_CaftPlan)
         Dim AEIC As New alteviaTaxDescription(pbTaxType.AddedEarningsCredit, "Fed AEIC", "Earned Income Credit", pbExclude.pbWithHoldingStatus)
-        Dim AEICStatus As alteviaPrompt = NewPrompt(pbPromptType.PickList, 0, pbPromptValueType.Integer, "AEIC", "N")
-        AEICStatus.PickList = New alteviaPickList
+        Dim AEICStatus As alteviaPrompt = NewPickListPrompt("AEIC", pbPromptValueType.Integer, "N")
         AEICStatus.PickList.Add("N", "None (no longer paid)")
         AEIC.UIPrompts.Add(AEICStatus)
         AEIC.TaxDefinitions.Add(NewDefinition("Earned Income Credit", pbTaxRateType.Flat, 0, 0, New alteviaPreTaxRecognizer(True)))
@@ -175,17 +189,12 @@ Public Class California26
         mEmperTaxDecs = New alteviaTaxDescriptions
 
         Dim WH As New alteviaTaxDescription(pbTaxType.Withholding, "CA WH", "California Withholding", pbExclude.pbTaxTypeFed)
-        Dim Status As alteviaPrompt = NewPrompt(pbPromptType.TaxStatus, 0, pbPromptValueType.Integer, "Status", "S")
-        Status.PickList = New alteviaPickList
+        Dim Status As alteviaPrompt = NewPickListPrompt("Status", pbPromptValueType.Integer, "S")
         Status.PickList.Add("S", "Single or Married (with two or more incomes)", 5700, 0)
         Status.PickList.Add("M", "Married (one income)", 11400, 1)
         Status.PickList.Add("H", "Head of Household", 11400, 1)
         WH.UIPrompts.Add(Status)
-        Dim Allowances As alteviaPrompt = NewPrompt(pbPromptType.BracketNum, pbPromptSubType.AssocValue, pbPromptValueType.Integer, "Allowances", 0)
-        Allowances.AssocValue = 170
-        Allowances.LowerBound = 0
-        Allowances.UpperBound = 99
-        WH.UIPrompts.Add(Allowances)
+        WH.UIPrompts.Add(NewAllowancesPrompt(pbPromptSubType.AssocValue, 170))
         WH.UIPrompts.Add(NewAddedWHPrompt())
         Dim Starts() As Double = {0, 11100, 26300, 41500, 57600, 72800, 371500, 445800, 743000, 1000000}
         Dim Rates() As Double = {0.011, 0.022, 0.044, 0.066, 0.088, 0.1023, 0.1133, 0.1243, 0.1353, 0.1463}
@@ -247,12 +256,10 @@ Public Class Arizona26
         mEmperTaxDecs = New alteviaTaxDescriptions
 
         Dim WH As New alteviaTaxDescription(pbTaxType.Withholding, "AZ WH", "Arizona Withholding", pbExclude.pbTaxTypeFed)
-        Dim Status As alteviaPrompt = NewPrompt(pbPromptType.TaxStatus, 0, pbPromptValueType.Integer, "Status", "L")
-        Status.PickList = New alteviaPickList
+        Dim Status As alteviaPrompt = NewPickListPrompt("Status", pbPromptValueType.Integer, "L")
         Status.PickList.Add("L", "Percentage of gross")
         WH.UIPrompts.Add(Status)
-        Dim Percent As alteviaPrompt = NewPrompt(pbPromptType.PickList, 0, pbPromptValueType.Percentage, "Percent of gross", "2.0")
-        Percent.PickList = New alteviaPickList
+        Dim Percent As alteviaPrompt = NewPickListPrompt("Percent of gross", pbPromptValueType.Percentage, "2.0")
         For Each Pct As String In New String() {"0.5", "1.0", "1.5", "2.0", "2.5", "3.0", "3.5"}
             Percent.PickList.Add(Pct, Pct & "%")
         Next
