@@ -189,7 +189,7 @@ Friend Class alteviaEarnings
     End Function
 
     Friend Function TaxableEarningsWH() As Double
-        Return TaxableEarningsWH(New List(Of String))
+        Return TaxableEarningsWH(Nothing)
     End Function
 
     ''' <summary>
@@ -201,28 +201,28 @@ Friend Class alteviaEarnings
         Dim Prev As Double
         If mStateNonTaxableEarnings <> 0 Then
             Prev = Amt : Amt -= mStateNonTaxableEarnings
-            Desc.Add(String.Format("{0:C} less State non-taxable of {1:C} is {2:C}", Prev, mStateNonTaxableEarnings, Amt))
+            Note(Desc, "{0:C} less State non-taxable of {1:C} is {2:C}", Prev, mStateNonTaxableEarnings, Amt)
         End If
         If mStateExcludedAmts(pbExclude.pbTaxTypeFed) <> 0 Then
             Prev = Amt : Amt -= mStateExcludedAmts(pbExclude.pbTaxTypeFed)
-            Desc.Add(String.Format("{0:C} less excluded of {1:C} is {2:C}", Prev, mStateExcludedAmts(pbExclude.pbTaxTypeFed), Amt))
+            Note(Desc, "{0:C} less excluded of {1:C} is {2:C}", Prev, mStateExcludedAmts(pbExclude.pbTaxTypeFed), Amt)
         End If
         If mStateFlatRateExcluded <> 0 Then
             Prev = Amt : Amt -= mStateFlatRateExcluded
-            Desc.Add(String.Format("{0:C} less earnings of {1:C}, taxed at flat rate is {2:C}", Prev, mStateFlatRateExcluded, Amt))
+            Note(Desc, "{0:C} less earnings of {1:C}, taxed at flat rate is {2:C}", Prev, mStateFlatRateExcluded, Amt)
         End If
         For Typ As Integer = 0 To 5
             If Not mPreTaxRecognizer.RecognizePreTax(Typ) Then Continue For
             Dim PlanAmt As Double = mParent.mPreTaxPlans.PlanAmount(Typ) - mStatePreTaxPlansAllocated(Typ)
             If PlanAmt = 0 Then Continue For
             Prev = Amt : Amt -= PlanAmt
-            Desc.Add(String.Format("{0:C} less {1:C}({2}) is {3:C}", Prev, PlanAmt, mParent.Names(Typ), Amt))
+            Note(Desc, "{0:C} less {1:C}({2}) is {3:C}", Prev, PlanAmt, mParent.Names(Typ), Amt)
         Next
         Return Amt
     End Function
 
     Friend Function TaxableEarningsOther(ByVal Excluded As pbExclude, ByVal Recognizer As IPreTaxRecognizer) As Double
-        Return TaxableEarningsOther(Excluded, Recognizer, New List(Of String))
+        Return TaxableEarningsOther(Excluded, Recognizer, Nothing)
     End Function
 
     ''' <summary>
@@ -234,19 +234,26 @@ Friend Class alteviaEarnings
         Dim Prev As Double
         If mStateNonTaxableEarnings <> 0 Then
             Prev = Amt : Amt -= mStateNonTaxableEarnings
-            Desc.Add(String.Format("{0:C} less State non-taxable of {1:C} is {2:C}", Prev, mStateNonTaxableEarnings, Amt))
+            Note(Desc, "{0:C} less State non-taxable of {1:C} is {2:C}", Prev, mStateNonTaxableEarnings, Amt)
         End If
         If mStateExcludedAmts(Excluded) <> 0 Then
             Prev = Amt : Amt -= mStateExcludedAmts(Excluded)
-            Desc.Add(String.Format("{0:C} less excluded of {1:C} is {2:C}", Prev, mStateExcludedAmts(Excluded), Amt))
+            Note(Desc, "{0:C} less excluded of {1:C} is {2:C}", Prev, mStateExcludedAmts(Excluded), Amt)
         End If
         For Typ As Integer = 0 To 5
             If Not Recognizer.RecognizePreTax(Typ) OrElse mParent.mPreTaxPlans.PlanAmount(Typ) = 0 Then Continue For
             Prev = Amt : Amt -= mParent.mPreTaxPlans.PlanAmount(Typ)
-            Desc.Add(String.Format("{0:C} less {1:C}({2}) is {3:C}", Prev, mParent.mPreTaxPlans.PlanAmount(Typ), mParent.Names(Typ), Amt))
+            Note(Desc, "{0:C} less {1:C}({2}) is {3:C}", Prev, mParent.mPreTaxPlans.PlanAmount(Typ), mParent.Names(Typ), Amt)
         Next
         Return Amt
     End Function
+
+    ''' <summary>
+    ''' Adds a described step; a calculation without a description formats nothing.
+    ''' </summary>
+    Private Shared Sub Note(ByVal Desc As List(Of String), ByVal Text As String, ByVal ParamArray Args() As Object)
+        If Desc IsNot Nothing Then Desc.Add(String.Format(Text, Args))
+    End Sub
 
     ''' <summary>
     ''' Clears every line's amount and options.
