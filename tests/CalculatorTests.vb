@@ -171,7 +171,8 @@ Public Class CalculatorTests
             Box.Focus()
             Application.DoEvents()
             Main.LockToolStripButton.PerformClick()
-            Box.Text = "1000.00"
+            ' Grouped, as the box shows amounts of 1,000 or more.
+            Box.Text = "1,000.00"
             Application.DoEvents()
             Assert.True(pbGlobal.gEngine.NetPayLocked)
             Assert.Equal("Un-Lock", Main.LockToolStripButton.Text)
@@ -180,6 +181,19 @@ Public Class CalculatorTests
             Assert.Equal(altevia.PayBreezeII.My.MySettings.Default.GrossUpLineDesc, GrossUp.DescTextBox.Text)
             Assert.True(GrossUp.Earnline.Amount > 0)
             Assert.Equal(1000.0 + GrossUp.Earnline.Amount, pbGlobal.gEngine.Earnings.TotalEarnings, 2)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RightClickOnAResultBoxOpensItsLockAndCalculationMenu()
+        ' A right-click opens the box's ContextMenu where it has one, before its ContextMenuStrip.
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            Dim Box As TextBox = Main.FedWHPbRWResults.ValueTextBox
+            Assert.Same(Main.FedWHPbRWResults.ResultsContextMenu, Box.ContextMenuStrip)
+            Assert.Null(GetType(Control).GetField("context_menu", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Box))
         Finally
             Main.Close()
         End Try

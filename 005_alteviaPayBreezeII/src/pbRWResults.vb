@@ -33,6 +33,8 @@ Public Class pbRWResults
         'Add any initialization after the InitializeComponent() call.
         ' NO - no binding with this method
         ValueTextBox.ContextMenuStrip = ResultsContextMenu
+        ' Mono's TextBox has its own Undo/Cut/Copy menu, which would open instead of the strip.
+        ValueTextBox.ContextMenu = Nothing
     End Sub
 
     Public Sub New(ByVal BS As BindingSource, ByVal Prop As String, ByVal LockProp As String)
@@ -163,10 +165,11 @@ Public Class pbRWResults
 #Region " V E R S I O N   2.X   T E X T B O X   E X T E N S I O N "
 
     Private Sub OnResultsWrite(ByVal sender As Object, ByVal e As System.Windows.Forms.ConvertEventArgs)
-        ' CStr(Nothing) is "", so both null and blank become 0.
-        If CStr(e.Value) = "" Then
-            e.Value = 0
-        End If
+        ' The data source is handed a Double for any text the box shows, grouped ("1,000.00") or
+        ' not. Null, blank and text that is no number yet (a lone "-") become 0.
+        Dim Amount As Double
+        Double.TryParse(CStr(e.Value), Globalization.NumberStyles.Any, Nothing, Amount)
+        e.Value = Amount
 
     End Sub
 
