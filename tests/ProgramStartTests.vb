@@ -35,4 +35,22 @@ Public Class ProgramStartTests
             Main.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub MainWindowRecalculatesWhenAllowancesAreTypedAndLeft()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            Dim Allowances As NumericUpDown = Main.FedFlowLayoutPanel.Controls.OfType(Of pbAllowances).Single.AllowNumericUpDown
+            Allowances.Focus()
+            Allowances.Controls.OfType(Of TextBox).Single.Text = "2"
+            Main.FedWHPbRWResults.ValueTextBox.Focus()
+            Application.DoEvents()
+            Assert.Equal(2D, Allowances.Value)
+            Assert.Equal(2, pbGlobal.gEngine.FedAllowances)
+            ' 26,000 - 2 x 4,300 = 17,400: 1,300 x 10% = 130, / 26
+            Assert.Equal(5.0, pbGlobal.gEngine.FedWH)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
 End Class

@@ -43,6 +43,19 @@ Public Class LayoutSlipTests
     End Sub
 
     <Fact>
+    Public Sub TheCalcBoxStandsWholeOnTheToolbarBesideItsLabel()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartMainWindow()
+        Try
+            Dim Box As Drawing.Rectangle = Main.CalcToolStripTextBox.Bounds
+            Assert.Equal(200, Box.Width)
+            Assert.True(Main.MainToolStrip.DisplayRectangle.Contains(Box))
+            Assert.Equal(Main.CalcToolStripLabel.Bounds.Right + Main.CalcToolStripTextBox.Margin.Left, Box.Left, 1)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub WithoutAccountsBothDeductionHeadersSpanTheAccountColumn()
         Dim Header As New pbDedRowDesc
         Header.Accounting = False

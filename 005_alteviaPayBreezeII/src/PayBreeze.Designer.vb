@@ -423,6 +423,7 @@ Partial Class PayBreeze
         Me.CalcToolStripTextBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.CalcToolStripTextBox.Name = "CalcToolStripTextBox"
         Me.CalcToolStripTextBox.Size = New System.Drawing.Size(200, 27)
+        Me.CalcToolStripTextBox.TextBox.MinimumSize = New System.Drawing.Size(200, 0)
         Me.CalcToolStripTextBox.ToolTipText = "Calc Text Box:" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Simple calculator used for 'on screen'" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "calculations. e.g 3*4= results in 12." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "See help for more advanced uses."
         '
         'CalcToolStripLabel

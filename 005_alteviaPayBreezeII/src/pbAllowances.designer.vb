@@ -51,7 +51,6 @@ Partial Class pbAllowances
         Me.AllowNumericUpDown.Name = "AllowNumericUpDown"
         Me.AllowNumericUpDown.Size = New System.Drawing.Size(56, 19)
         Me.AllowNumericUpDown.TabIndex = 1
-        Me.AllowNumericUpDown.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'AllowLabel
         '

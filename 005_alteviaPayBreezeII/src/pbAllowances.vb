@@ -60,6 +60,9 @@ Public Class pbAllowances
     End Sub
 
     Private Sub AllowNumericUpDown_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles AllowNumericUpDown.Leave
+        ' Mono's NumericUpDown can leave the first number typed after a start or a change made in
+        ' code unread, and raises no KeyUp, so the typed text is taken here, within the bounds.
+        AllowNumericUpDown.Value = Math.Min(Math.Max(CDec(Val(AllowNumericUpDown.Text)), AllowNumericUpDown.Minimum), AllowNumericUpDown.Maximum)
         RaiseEvent OnDontNeedArrowKeys()
     End Sub
 
