@@ -44,6 +44,15 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub ClosingTheMainWindowSavesTheSettingsItOnlyReadForTheNextStart()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Main.Close()
+        Saved.Reload()
+        ' The earnings line formats its rate with ElRateFormat, which nothing sets.
+        Assert.Equal("#,##0.00##", Saved.ElRateFormat)
+    End Sub
+
+    <Fact>
     Public Sub PagesNeverOpenedAreNotApplied()
         ' "Not" keeps each state's own rounding; a rounding page applied saves a list instead.
         Saved.RoundedStates = "Not"
