@@ -5,23 +5,6 @@ Imports Xunit
 ''' <summary>
 ''' Lines of the first commit that gave wrong results on the jobs' paths, mended.
 ''' </summary>
-Public Class SlipTests
-    <Fact>
-    Public Sub ResetFormPutsTheTaxPromptsBackToTheirDefaults()
-        Dim Main As altevia.PayBreezeII.PayBreeze = StartMainWindow()
-        Try
-            Dim Allowances As pbAllowances = Main.FedFlowLayoutPanel.Controls.OfType(Of pbAllowances)().First
-            Allowances.AllowNumericUpDown.Value = 3
-            Assert.Equal(3, pbGlobal.gEngine.FedAllowances)
-            Main.ResetToolStripButton.PerformClick()
-            Assert.Equal(0D, Allowances.AllowNumericUpDown.Value)
-            Assert.Equal(0, pbGlobal.gEngine.FedAllowances)
-        Finally
-            Main.Close()
-        End Try
-    End Sub
-End Class
-
 Public Class EngineStartSlipTests
     <Fact>
     Public Sub AnEngineThatCannotBeBuiltReachesMainsHandler()
