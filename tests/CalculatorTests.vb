@@ -145,6 +145,18 @@ Public Class CalculatorTests
     End Sub
 
     <Fact>
+    Public Sub CalculatorWorksOutParenthesesBeforeTheOperatorAfterThem()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            Main.CalcToolStripTextBox.Text = "(G1+150)/2"
+            Main.CalcToolStripLabel.PerformClick()
+            Assert.Equal("575", Main.CalcToolStripTextBox.Text)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FederalTaxTablesShowAndCopyTheFederalTableLines()
         Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
         Try

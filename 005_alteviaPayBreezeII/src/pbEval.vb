@@ -23,11 +23,11 @@ Friend Class pbEval
     ' Loop #2 until no more * or / signs exist
     ' Loop #3 until sign are explicit
 
-    Private Const Num As String = "(\-?\d*\.?\d*)" ' an optional sign plus an optional number of digits
+    Private Const Num As String = "(\-?(?=\.?\d)\d*\.?\d*)" ' an optional sign plus a number with at least one digit
 
     ''' <summary>
-    ''' Num can match an empty string, so a match may have an empty operand. Num's optional leading
-    ''' "-" lets a negative right operand be taken whole, so "5 - -2" pairs 5 with -2.
+    ''' Num's optional leading "-" lets a negative right operand be taken whole, so "5 - -2" pairs
+    ''' 5 with -2.
     ''' </summary>
     Private reAddSub As Regex = New Regex(Num & "\s*([-+])" &
                                           "\s*" & Num)
