@@ -70,6 +70,30 @@ Public Class CalculatorTests
     End Sub
 
     <Fact>
+    Public Sub EarnOptFlatRateOnTheNextLineWithholdsItAtTheSupplementalRate()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            Dim Before As Double = pbGlobal.gEngine.FedWH
+            Dim Line As pbEarnLine = pbGlobal.gEarnLines(1)
+            Line.DescTextBox.Text = "Calc test flat"
+            Line.HoursPbNumTextBox.Text = "4"
+            Line.RatePbNumTextBox.Text = "37.50"
+            Application.DoEvents()
+            WhenShown(Of EarnOpt)(Sub(Dlg)
+                                      ' Supplemental is already chosen on the line before, so its handler does not run again.
+                                      Dlg.NextButton.PerformClick()
+                                      Dlg.FedFlatCheckBox.Checked = True
+                                      Dlg.CloseButton.PerformClick()
+                                  End Sub, Sub() Invoke(Main, "OnEarnOptDialogRequested", pbGlobal.gEarnLines(0).OptLabel, EventArgs.Empty))
+            ' The regular pay's withholding plus 150 x 22%
+            Assert.Equal(Before + 33.0, pbGlobal.gEngine.FedWH, 2)
+        Finally
+            pbGlobal.gEarnTypes.Remove("Calc test flat")
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EarnOptNextToAnEmptyLineLeavesThePreviousTypeAlone()
         Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
         Try

@@ -334,6 +334,7 @@ Partial Friend Class EarnOpt
         FedFlatPanel.Enabled = FedFlatCheckBox.Checked
         mCurrentDataRow.FedUseFlatRate = FedFlatCheckBox.Checked
         If Not mCurrentEngineEarnLine Is Nothing Then
+            If FedFlatCheckBox.Checked Then mCurrentEngineEarnLine.FedFlatRate = FedOtherRatePbNumTextBox.DoubleValue / 100
             mCurrentEngineEarnLine.UseFedFlatRate = FedFlatCheckBox.Checked
             gEngine.Calculate()
         End If
@@ -474,6 +475,7 @@ Partial Friend Class EarnOpt
         StateFlatPanel.Enabled = StateFlatCheckBox.Checked
         mCurrentDataRow.StateUseFlatRate = StateFlatCheckBox.Checked
         If Not mCurrentEngineEarnLine Is Nothing Then
+            If StateFlatCheckBox.Checked Then mCurrentEngineEarnLine.StateFlatRate = StateOtherRatePbNumTextBox.DoubleValue / 100
             mCurrentEngineEarnLine.UseStateFlatRate = StateFlatCheckBox.Checked
             gEngine.Calculate()
         End If
