@@ -132,6 +132,17 @@ Public Class CalculatorTests
     End Sub
 
     <Fact>
+    Public Sub DeleteEarningsTypesRecalculatesTheClearedPaycheck()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            WhenShown(Of EarnTypeDelete)(Sub(Dlg) Dlg.CloseButton.PerformClick(), Sub() Main.DeleteEarningsTypesToolStripMenuItem.PerformClick())
+            Assert.Equal(0.0, Main.NetPayPbRWResults.ValueTextBox.DoubleValue)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub GroupLifeImputesTheCoverageCostForTheAge()
         Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
         Try

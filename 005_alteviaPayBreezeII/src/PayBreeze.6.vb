@@ -138,6 +138,7 @@ Partial Public Class PayBreeze
         For Each pbl1 As pbEarnLine In gEarnLines
             pbl1.Reset(True, True, True)
         Next
+        mEngine.Calculate()
         Dim datadialog As New EarnTypeDelete
         datadialog.ShowDialog()
 
@@ -150,6 +151,7 @@ Partial Public Class PayBreeze
         For Each pbl1 As pbEarnLine In gEarnLines
             pbl1.Reset(True, True, True)
         Next
+        mEngine.Calculate()
         gEarnTypes.Clear()
     End Sub
 
