@@ -163,6 +163,25 @@ Public Class CalculatorTests
     End Sub
 
     <Fact>
+    Public Sub GroupLifeRecalculatesWhenTheCoverageChanges()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            Dim Amount As Double
+            WhenShown(Of GroupLife)(Sub(Dlg)
+                                        Dlg.AgeListBox.SelectedIndex = 5
+                                        Dlg.AnnualContributionPbNumTextBox.Text = "60"
+                                        Dlg.CoveragePbNumTextBox.Text = "150000"
+                                        Amount = Dlg.GtlAmount
+                                        Dlg.Cancel_Button.PerformClick()
+                                    End Sub, Sub() Invoke(pbGlobal.gEarnLines(1).RatePbNumTextBox, "OnKeyPress", New KeyPressEventArgs(Chr(7))))
+            ' (150,000 - 50,000) / 1,000 x 0.15 x 12 - 60
+            Assert.Equal(120.0, Amount)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EqualsInANumberBoxEvaluatesALineReference()
         Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
         Try

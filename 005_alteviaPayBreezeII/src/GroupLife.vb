@@ -142,7 +142,7 @@ Partial Public Class GroupLife
         txtbox.Text = Format(txtbox.DoubleValue, "C")
     End Sub
 
-    Private Sub AgeListBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AgeListBox.SelectedIndexChanged
+    Private Sub AgeListBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AgeListBox.SelectedIndexChanged, CoveragePbNumTextBox.TextChanged, KeyEmployeeCheckBox.CheckedChanged
         Me.DoCalculation()
     End Sub
 
