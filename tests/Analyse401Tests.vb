@@ -86,6 +86,26 @@ Public Class Analyse401Tests
     End Sub
 
     <Fact>
+    Public Sub SetupKeepsApply401kLimitsUnticked()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck(10, 0)
+        Try
+            altevia.PayBreezeII.My.MySettings.Default.Apply401kLimits = False
+            Dim Ticked As Boolean = True
+            OpenAssistant(Main, Sub(Assistant)
+                                    WhenShown(Of Setup401Limits)(Sub(Setup)
+                                                                     Ticked = Setup.ApplyLimitsCheckBox.Checked
+                                                                     Setup.CmdOk.PerformClick()
+                                                                 End Sub, Sub() Assistant.SetupButton.PerformClick())
+                                End Sub)
+            Assert.False(Ticked)
+            Assert.False(altevia.PayBreezeII.My.MySettings.Default.Apply401kLimits)
+        Finally
+            altevia.PayBreezeII.My.MySettings.Default.Apply401kLimits = True
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub YearlyContributionStopsAtTheLimitRaisedByCatchupWhenEligible()
         Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck(60, 0)
         Try

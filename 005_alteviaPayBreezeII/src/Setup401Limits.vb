@@ -13,9 +13,9 @@ Friend Class Setup401Limits
 
 		MyBase.New()
 
-        mEngine = TheEngine
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
+        mEngine = TheEngine
         AddEventHandlers(Me)
         ' After InitializeComponent so the controls exist.
         ChangeFont(Me, My.Settings.CurFont)
@@ -169,6 +169,8 @@ Friend Class Setup401Limits
     End Sub
 
     Private Sub ApplyLimitsCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApplyLimitsCheckBox.CheckedChanged
+        ' The designer's Checked = True raises this inside InitializeComponent, before mEngine is set: no change to save.
+        If mEngine Is Nothing Then Return
         ' Takes effect at once, not on Ok; Cancel leaves the new value in place.
         My.Settings.Apply401kLimits = ApplyLimitsCheckBox.Checked
         mEngine.Apply401kLimits = ApplyLimitsCheckBox.Checked
