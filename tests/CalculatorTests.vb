@@ -48,6 +48,32 @@ Public Class CalculatorTests
     End Sub
 
     <Fact>
+    Public Sub W4ReportIsPreparedForTheNameTypedInTheDialog()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            pbGlobal.gPayee.Name = ""
+            Dim Pages As New List(Of String)
+            ' The page header's left part, where "Prepared for:" goes; the page number is on the right.
+            Dim Header As Action(Of W4) = Sub(Dlg)
+                                              Using Page As New System.Drawing.Bitmap(850, 300), G As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(Page)
+                                                  G.Clear(System.Drawing.Color.White)
+                                                  Invoke(Dlg, "DoPageHeader", New System.Drawing.Printing.PrintPageEventArgs(G, New System.Drawing.Rectangle(50, 50, 750, 200), New System.Drawing.Rectangle(0, 0, 850, 300), New System.Drawing.Printing.PageSettings))
+                                                  Pages.Add(String.Concat(From X In Enumerable.Range(0, 300), Y In Enumerable.Range(0, 300) Select Ink = Page.GetPixel(X, Y).R))
+                                              End Using
+                                          End Sub
+            WhenShown(Of W4)(Sub(Dlg)
+                                 Header(Dlg)
+                                 Dlg.NameTextBox.Text = "Jane Doe"
+                                 Header(Dlg)
+                                 Dlg.Close()
+                             End Sub, Sub() Main.W4ToolStripButton.PerformClick())
+            Assert.NotEqual(Pages(0), Pages(1))
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EarnOptExclusionFromFederalWithholdingLowersFederalTaxableEarnings()
         Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
         Try

@@ -653,8 +653,8 @@ Public Class W4
 
         TextTop += lineheight * 1.5
         TextLeft = BoundsLeft
-        If gPayee.Name <> "" Then
-            outstr = "Prepared for: " & gPayee.Name
+        If NameTextBox.Text <> "" Then
+            outstr = "Prepared for: " & NameTextBox.Text
             Graphic.DrawString(outstr, MyFont, Brushes.Black, TextLeft, TextTop)
         End If
 
