@@ -48,6 +48,32 @@ Public Class CalculatorTests
     End Sub
 
     <Fact>
+    Public Sub W4ReportIsPreparedForTheNameTypedInTheDialog()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            pbGlobal.gPayee.Name = ""
+            Dim Pages As New List(Of String)
+            ' The page header's left part, where "Prepared for:" goes; the page number is on the right.
+            Dim Header As Action(Of W4) = Sub(Dlg)
+                                              Using Page As New System.Drawing.Bitmap(850, 300), G As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(Page)
+                                                  G.Clear(System.Drawing.Color.White)
+                                                  Invoke(Dlg, "DoPageHeader", New System.Drawing.Printing.PrintPageEventArgs(G, New System.Drawing.Rectangle(50, 50, 750, 200), New System.Drawing.Rectangle(0, 0, 850, 300), New System.Drawing.Printing.PageSettings))
+                                                  Pages.Add(String.Concat(From X In Enumerable.Range(0, 300), Y In Enumerable.Range(0, 300) Select Ink = Page.GetPixel(X, Y).R))
+                                              End Using
+                                          End Sub
+            WhenShown(Of W4)(Sub(Dlg)
+                                 Header(Dlg)
+                                 Dlg.NameTextBox.Text = "Jane Doe"
+                                 Header(Dlg)
+                                 Dlg.Close()
+                             End Sub, Sub() Main.W4ToolStripButton.PerformClick())
+            Assert.NotEqual(Pages(0), Pages(1))
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EarnOptExclusionFromFederalWithholdingLowersFederalTaxableEarnings()
         Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
         Try
@@ -65,6 +91,30 @@ Public Class CalculatorTests
             Assert.True(pbGlobal.gEarnTypes.GetRow("Calc test tips").FedXWH)
         Finally
             pbGlobal.gEarnTypes.Remove("Calc test tips")
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EarnOptFlatRateOnTheNextLineWithholdsItAtTheSupplementalRate()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            Dim Before As Double = pbGlobal.gEngine.FedWH
+            Dim Line As pbEarnLine = pbGlobal.gEarnLines(1)
+            Line.DescTextBox.Text = "Calc test flat"
+            Line.HoursPbNumTextBox.Text = "4"
+            Line.RatePbNumTextBox.Text = "37.50"
+            Application.DoEvents()
+            WhenShown(Of EarnOpt)(Sub(Dlg)
+                                      ' Supplemental is already chosen on the line before, so its handler does not run again.
+                                      Dlg.NextButton.PerformClick()
+                                      Dlg.FedFlatCheckBox.Checked = True
+                                      Dlg.CloseButton.PerformClick()
+                                  End Sub, Sub() Invoke(Main, "OnEarnOptDialogRequested", pbGlobal.gEarnLines(0).OptLabel, EventArgs.Empty))
+            ' The regular pay's withholding plus 150 x 22%
+            Assert.Equal(Before + 33.0, pbGlobal.gEngine.FedWH, 2)
+        Finally
+            pbGlobal.gEarnTypes.Remove("Calc test flat")
             Main.Close()
         End Try
     End Sub
@@ -108,6 +158,17 @@ Public Class CalculatorTests
     End Sub
 
     <Fact>
+    Public Sub DeleteEarningsTypesRecalculatesTheClearedPaycheck()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            WhenShown(Of EarnTypeDelete)(Sub(Dlg) Dlg.CloseButton.PerformClick(), Sub() Main.DeleteEarningsTypesToolStripMenuItem.PerformClick())
+            Assert.Equal(0.0, Main.NetPayPbRWResults.ValueTextBox.DoubleValue)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub GroupLifeImputesTheCoverageCostForTheAge()
         Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
         Try
@@ -128,6 +189,25 @@ Public Class CalculatorTests
     End Sub
 
     <Fact>
+    Public Sub GroupLifeRecalculatesWhenTheCoverageChanges()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            Dim Amount As Double
+            WhenShown(Of GroupLife)(Sub(Dlg)
+                                        Dlg.AgeListBox.SelectedIndex = 5
+                                        Dlg.AnnualContributionPbNumTextBox.Text = "60"
+                                        Dlg.CoveragePbNumTextBox.Text = "150000"
+                                        Amount = Dlg.GtlAmount
+                                        Dlg.Cancel_Button.PerformClick()
+                                    End Sub, Sub() Invoke(pbGlobal.gEarnLines(1).RatePbNumTextBox, "OnKeyPress", New KeyPressEventArgs(Chr(7))))
+            ' (150,000 - 50,000) / 1,000 x 0.15 x 12 - 60
+            Assert.Equal(120.0, Amount)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EqualsInANumberBoxEvaluatesALineReference()
         Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
         Try
@@ -140,6 +220,18 @@ Public Class CalculatorTests
             Assert.Equal(37.5, Line.RatePbNumTextBox.DoubleValue)
         Finally
             pbGlobal.gEarnTypes.Remove("Calc test eval")
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CalculatorWorksOutParenthesesBeforeTheOperatorAfterThem()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            Main.CalcToolStripTextBox.Text = "(G1+150)/2"
+            Main.CalcToolStripLabel.PerformClick()
+            Assert.Equal("575", Main.CalcToolStripTextBox.Text)
+        Finally
             Main.Close()
         End Try
     End Sub
