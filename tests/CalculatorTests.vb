@@ -235,6 +235,9 @@ Public Class CalculatorTests
             Assert.Contains("Supplemental Rate: 22%", Text)
             Assert.Contains("Over $16,100.00: $0.00 plus 10%", Text)
             Assert.DoesNotContain("** California", Text)
+            ' Each federal tax after withholding shows its table: Social Security's and Medicare's rates.
+            Assert.Contains("$0.00 plus 6.2%", Text)
+            Assert.Contains("$0.00 plus 1.45%", Text)
         Finally
             Main.Close()
         End Try

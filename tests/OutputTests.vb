@@ -216,6 +216,93 @@ Public Class OutputTests
     End Sub
 
     <Fact>
+    Public Sub MemDisplayPreviewsTheSummaryEachTimeAndPrintsOnlyWhenAsked()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartMainWindow()
+        Dim Pages As New List(Of Integer)
+        Dim PageInfos As FieldInfo = GetType(PrintPreviewControl).GetField("page_infos", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Try
+            pbGlobal.gSummary = Nothing
+            SetPaycheck("Jane Doe", "40", "Dues", "12.50")
+            Main.MemAddToolStripButton.PerformClick()
+            ' Opened, opened and printed, opened after the print: each preview holds the page.
+            For Each PrintIt As Boolean In {False, True, False}
+                WhenShown(Of SummaryForm)(Sub(F)
+                                              F.PrintPreviewControl1.Refresh()
+                                              Pages.Add(DirectCast(PageInfos.GetValue(F.PrintPreviewControl1), Array).Length)
+                                              If PrintIt Then F.PrintToolStripButton.PerformClick()
+                                              F.ContinueToolStripButton.PerformClick()
+                                          End Sub, Sub() Main.MemDisplayToolStripButton.PerformClick())
+            Next
+            Assert.Equal({1, 1, 1}, Pages)
+        Finally
+            pbGlobal.gSummary = Nothing
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PrintPrintsTheCopiesSetOnTheOutputPage()
+        Dim Mode As Integer = Settings.OutputMode, Copies As Integer = Settings.CopyCount
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Dim Pdfs As Integer = PdfCount()
+        Try
+            WhenShown(Of SettingsDialog)(Sub(D)
+                                             D.PagesTabControl.SelectedIndex = 4
+                                             D.SetOutput.OutputRadioButtons(pbGlobal.OutputOptions.pbPrinterOnly).Checked = True
+                                             D.SetOutput.CopiesNumericUpDown.Value = 2
+                                             D.OK_Button.PerformClick()
+                                         End Sub, Sub() Main.SettingsToolStripMenuItem.PerformClick())
+            Main.PrintEarningsStatementToolStripMenuItem.PerformClick()
+            AssertPrinted(Pdfs, 1)
+            Dim Pdf As String = IO.Directory.GetFiles(PdfFolder, "*.pdf").OrderBy(Function(F) IO.File.GetLastWriteTime(F)).Last
+            Assert.Equal(2, System.Text.RegularExpressions.Regex.Matches(IO.File.ReadAllText(Pdf), "/Type\s*/Page\b").Count)
+        Finally
+            Settings.OutputMode = Mode
+            Settings.CopyCount = Copies
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FileOutputFilesEachMemoLineAsOneMemoRecord()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartMainWindow()
+        Dim Path As String = IO.Path.GetTempFileName()
+        IO.File.Delete(Path)
+        Try
+            SetPaycheck("Jane Doe", "40", "Dues", "12.50")
+            Dim Editor As New pbRichTextBox
+            Editor.rtb.Text = "First line" & vbLf & "Second line"
+            pbGlobal.gPayee.Memo = Editor.Text
+            PrintAndAppend(Main, Path)
+            Assert.Equal({"8" & vbTab & "123-45-6789" & vbTab & "Memo" & vbTab & "First line", "8" & vbTab & "123-45-6789" & vbTab & "Memo" & vbTab & "Second line"},
+                         IO.File.ReadAllLines(Path).Where(Function(L) L.StartsWith("8")))
+        Finally
+            Main.Close()
+            IO.File.Delete(Path)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ImportOfAnEmptyFileSaysTheFileIsEmpty()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartMainWindow()
+        Dim Path As String = IO.Path.GetTempFileName()
+        Dim Shown As String = Nothing
+        Dim Box As Type = GetType(MessageBox).GetNestedType("MessageBoxForm", BindingFlags.NonPublic)
+        Dim Answer As Action(Of Form) = Sub(F)
+                                            Shown = CStr(Box.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F))
+                                            F.Close()
+                                        End Sub
+        Try
+            Dim Opener As Action = Sub() AnswerFileDialog(Main.InFileDialog, Path, Sub() Main.ImportFileToolStripMenuItem.PerformClick())
+            GetType(ProgramStart).GetMethod("WhenShown", BindingFlags.NonPublic Or BindingFlags.Static).MakeGenericMethod(Box).Invoke(Nothing, New Object() {Answer, Opener})
+            Assert.Equal("The import file you selected is empty.", Shown)
+        Finally
+            Main.Close()
+            IO.File.Delete(Path)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PrintFormPrintsTheWindowAndCaptureFormCopiesIt()
         Dim Main As altevia.PayBreezeII.PayBreeze = StartMainWindow()
         Dim Pdfs As Integer = PdfCount()

@@ -147,12 +147,13 @@ Partial Public Class PayBreeze
         Next
 
         If gPayee.Memo <> "" Then
-            Dim s As String = gPayee.Memo
+            ' The memo holds RTF; its text, as the memo editor shows it, is filed.
+            Dim s As String = New pbRichTextBox With {.Text = gPayee.Memo}.rtb.Text
             Dim sa() As String
             values = "8" & delim & gPayee.SSN & delim & "Memo" & delim
             ' Each memo line gets its own "8" record with the prefix. An empty memo line therefore
             ' never becomes a blank line, which the reader would take as the end of the employee.
-            sa = s.Split(Chr(13))
+            sa = s.Split(Chr(10))
             For nctr As Integer = 0 To sa.Length - 1                                 'any line, empty or not, gets a line break in the output
                 sb.Append(values & sa(nctr))
                 PrintLine(mOutFileNum, sb.ToString)

@@ -290,7 +290,7 @@ Partial Public Class PayBreeze
                 TaxTableLines.Add(EETax.TaxDescription.LongName)
 
                 Select Case EETax.TaxDescription.TaxType
-                    Case pbTaxType.EEDeduction
+                    Case pbTaxType.EEDeduction, pbTaxType.Supplemental, pbTaxType.AddedEarningsCredit
                         TaxTableLines.AddRange(EETax.ViewTaxTables)
 
                     Case pbTaxType.EETax

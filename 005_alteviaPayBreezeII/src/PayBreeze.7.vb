@@ -329,6 +329,7 @@ Partial Public Class PayBreeze
         If My.Settings.OutputMode <> pbGlobal.OutputOptions.pbPrinterOnly Then FilePut()
         If My.Settings.OutputMode <> pbGlobal.OutputOptions.pbFileOnly Then
             If My.Settings.PrinterName <> "" Then EarnStatementPrintDocument.PrinterSettings.PrinterName = My.Settings.PrinterName
+            EarnStatementPrintDocument.PrinterSettings.Copies = CShort(My.Settings.CopyCount)
             EarnStatementPrintDocument.Print()
             ' The form is reset only after a printed statement, never after a file-only write.
             If My.Settings.ResetOnPrint Then DoReset()

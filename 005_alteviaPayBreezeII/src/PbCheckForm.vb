@@ -34,7 +34,8 @@ Partial Public Class PayBreeze
             Exit Function
         End Try
 
-        line = LineInput(GetImportFile)
+        ' An empty file is left for LoadData, which says so.
+        If Not EOF(GetImportFile) Then line = LineInput(GetImportFile)
 
 
     End Function

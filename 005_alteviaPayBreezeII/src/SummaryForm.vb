@@ -20,6 +20,9 @@ Public Class SummaryForm
             Zoom(zoomTo, New EventArgs)
         End If
         CountToolStripLabel.Text = gSummary.Count.ToString
+        ' Mono's preview keeps any status-dialog controller it finds on the document (an earlier
+        ' preview's or Print's); a plain one lets this preview set its own.
+        My.Forms.PayBreeze.SummaryEarnStatementPrintDocument.PrintController = New Printing.StandardPrintController
         PrintPreviewControl1.Document = My.Forms.PayBreeze.SummaryEarnStatementPrintDocument
     End Sub
     Private Sub PrintToolStripButton_Click(sender As System.Object, e As System.EventArgs) Handles PrintToolStripButton.Click
