@@ -59,7 +59,7 @@ Public Class TaxTables
     Private mTuples As New List(Of Tuple)
     Private mEngine As TaxWrapper
 
-    Private Class Tuple
+    Friend Class Tuple
         Public Abr As String
         Public Name As String
 

@@ -41,15 +41,10 @@ Public Class pbSetRounding
         Next
     End Sub
 
-    Public Class Tuple
-        Public Abr As String
-        Public Name As String
-
-        ''' <summary>
-        ''' The checked list box shows each item's ToString.
-        ''' </summary>
-        Public Overrides Function ToString() As String
-            Return Name
-        End Function
+    ''' <summary>
+    ''' A state as the tax-table picker lists it: abbreviation, and the name the list shows.
+    ''' </summary>
+    Friend Class Tuple
+        Inherits TaxTables.Tuple
     End Class
 End Class
