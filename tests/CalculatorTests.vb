@@ -268,6 +268,11 @@ Public Class CalculatorTests
             Application.DoEvents()
             Assert.True(pbGlobal.gEngine.NetPayLocked)
             Assert.Equal("Un-Lock", Main.LockToolStripButton.Text)
+            ' The box being typed into is not rewritten; once left, it shows the engine's net pay.
+            Assert.Equal("1,000.00", Box.Text)
+            Main.FedWHPbRWResults.ValueTextBox.Focus()
+            Application.DoEvents()
+            Assert.Equal("1000.00", Box.Text)
             Assert.Equal(1000.0, pbGlobal.gEngine.NetPay, 2)
             Dim GrossUp As pbEarnLine = pbGlobal.gEarnLines(1)
             Assert.Equal(altevia.PayBreezeII.My.MySettings.Default.GrossUpLineDesc, GrossUp.DescTextBox.Text)
@@ -341,8 +346,9 @@ Public Class CalculatorTests
             Assert.Contains("Supplemental Rate: 22%", Text)
             Assert.Contains("Over $16,100.00: $0.00 plus 10%", Text)
             Assert.DoesNotContain("** California", Text)
-            ' Each federal tax after withholding shows its table: Social Security's and Medicare's rates.
-            Assert.Contains("$0.00 plus 6.2%", Text)
+            ' Each federal tax after withholding shows its table: Social Security's wage base and
+            ' Medicare's rate.
+            Assert.Contains("6.2% of wages up to $184,500.00 a year", Text)
             Assert.Contains("$0.00 plus 1.45%", Text)
         Finally
             Main.Close()

@@ -152,7 +152,7 @@ Public Class alteviaTax
             Dim Lines As New List(Of String)
             Lines.Add(CD.Desc & ":")
             If CD.Value <> 0 Then Lines.Add(String.Format("Standard exemption {0:C}", CD.Value))
-            Lines.AddRange(mSelectedDefinition.TaxTables(CD.Tag).ViewLines)
+            Lines.AddRange(mSelectedDefinition.TaxTables(CD.Tag).ViewLines(mSelectedDefinition.TaxRateType))
             Return Lines.ToArray
         End Get
     End Property

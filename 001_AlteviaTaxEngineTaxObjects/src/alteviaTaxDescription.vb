@@ -74,6 +74,7 @@ Public Class alteviaTaxDefinition
     Public Sub New(ByVal Name As String, ByVal TaxRateType As pbTaxRateType, ByVal PreTaxRec As alteviaPreTaxRecognizer)
         Me.Name = Name
         Me.TaxRateType = TaxRateType
+        TaxTables.RateType = TaxRateType
         Me.PreTaxRec = PreTaxRec
     End Sub
 
@@ -130,6 +131,7 @@ Public Class alteviaTaxTables
     Implements ITaxTables
 
     Private mItems As New List(Of alteviaTaxTable)
+    Friend Property RateType() As pbTaxRateType
 
     Public Sub Add(ByVal Table As alteviaTaxTable)
         mItems.Add(Table)
@@ -167,7 +169,7 @@ Public Class alteviaTaxTables
             Dim Lines As New List(Of String)
             For Each Table As alteviaTaxTable In mItems
                 If Not String.IsNullOrEmpty(Table.Name) Then Lines.Add(Table.Name & ":")
-                Lines.AddRange(Table.ViewLines)
+                Lines.AddRange(Table.ViewLines(RateType))
             Next
             Return Lines.ToArray
         End Get
@@ -225,7 +227,11 @@ Public Class alteviaTaxTable
         Return Found
     End Function
 
-    Public Function ViewLines() As String()
+    ''' <summary>
+    ''' A FixedByBracket table's first StartingAmt is the yearly wage base, taxed at the last rate.
+    ''' </summary>
+    Public Function ViewLines(ByVal RateType As pbTaxRateType) As String()
+        If RateType = pbTaxRateType.FixedByBracket Then Return {String.Format("{0}% of wages up to {1:C} a year", mItems(mItems.Count - 1).TaxRate * 100, mItems(0).StartingAmt)}
         Dim Lines As New List(Of String)
         For Each TB As alteviaTaxBracket In mItems
             Lines.Add(String.Format("Over {0:C}: {1:C} plus {2}%", TB.StartingAmt, TB.BaseTax, TB.TaxRate * 100))

@@ -40,9 +40,12 @@ Public Class pbResults
                                 DataSourceUpdateMode.Never, "0.00", "C")
         ' Mono's binding neither applies the format string (nor parses currency text back) nor
         ' re-reads a nested property such as Earnings.TotalEarnings when the source resets: amounts
-        ' show as plain two-decimal numbers and every reset re-reads the value.
+        ' show as plain two-decimal numbers and every reset re-reads the value, unless the box's
+        ' update mode is Never (pbRWResults while typed into). Nor does Mono re-read when that mode
+        ' goes back to OnPropertyChanged, so the box re-reads once it is left.
         AddHandler mBinding.Format, Sub(sender As Object, e As ConvertEventArgs) If TypeOf e.Value Is Double Then e.Value = Format(e.Value, "0.00")
-        AddHandler BS.ListChanged, Sub() mBinding.ReadValue()
+        AddHandler BS.ListChanged, Sub() If mBinding.ControlUpdateMode <> ControlUpdateMode.Never Then mBinding.ReadValue()
+        AddHandler ValueTextBox.Leave, Sub() mBinding.ReadValue()
         ValueTextBox.DataBindings.Add(mBinding)
         mProp = Prop
 
