@@ -74,13 +74,23 @@ Public Class alteviaTaxDefinition
     Public Sub New(ByVal Name As String, ByVal TaxRateType As pbTaxRateType, ByVal PreTaxRec As alteviaPreTaxRecognizer)
         Me.Name = Name
         Me.TaxRateType = TaxRateType
-        TaxTables.RateType = TaxRateType
         Me.PreTaxRec = PreTaxRec
     End Sub
 
     Public Property Name() As String Implements ITaxDefinition.Name
-    Public Property TaxRateType() As pbTaxRateType Implements ITaxDefinition.TaxRateType
     Public ReadOnly Property TaxTables() As New alteviaTaxTables
+
+    ''' <summary>
+    ''' Kept by the tables, whose view lines depend on it.
+    ''' </summary>
+    Public Property TaxRateType() As pbTaxRateType Implements ITaxDefinition.TaxRateType
+        Get
+            Return TaxTables.RateType
+        End Get
+        Set(ByVal value As pbTaxRateType)
+            TaxTables.RateType = value
+        End Set
+    End Property
     Public Property ReqWholeDollarRound() As Boolean
     Public Property PreTaxRec() As alteviaPreTaxRecognizer
     Public Property NestedDefinitions() As alteviaTaxDefinitions
