@@ -114,8 +114,14 @@ Public Class Catalog
 
         ClassName = "Altevia.TaxEngine." + DllName + "." + ClassName
         Dim typTaxCatalog As Type = asm.GetType(ClassName)
-        ' The selector type must have a public parameterless constructor.
-        Dim oSelector As Object = Activator.CreateInstance(typTaxCatalog)
+        ' Built with the Friend constructor, the selector takes (Boolean, Integer) demo and region
+        ' values; otherwise it must have a public parameterless constructor.
+        Dim oSelector As Object
+        If PBStarted Then
+            oSelector = Activator.CreateInstance(typTaxCatalog, New Object() {mDemo, mRegion})
+        Else
+            oSelector = Activator.CreateInstance(typTaxCatalog)
+        End If
         mCatalog = CType(oSelector, ITaxObjSelecter)
 
         Return mCatalog
@@ -164,8 +170,7 @@ Public Class Catalog
         ' A date in another year replaces the selector and mCatalogYear. After that, TaxYear,
         ' CatalogRevisions, HelpFileName and the other properties report the newly loaded year.
         If EffDate.Year <> mCatalogYear Then
-            ' GetCatalog uses the selector's parameterless constructor, so the region and demo
-            ' values given to the Friend constructor are not passed on to the new selector.
+            ' GetCatalog passes on the region and demo values given to the Friend constructor.
             mCatalog = GetCatalog(EffDate)
         End If
         Return mCatalog.SelectByEffectivityDate(Obj, EffDate)
@@ -240,11 +245,10 @@ Public Class Catalog
             For Each y In mCatalogYears
                 DllName = preName + String.Format("{0:00}", y Mod 100)
                 ClassName = "Selector" + String.Format("{0:00}", y Mod 100)
-                ' Unlike the constructors, this builds the path from the running executable's
-                ' folder rather than from this assembly's folder. The catalog DLLs must sit beside
-                ' the executable for this property.
-                CatalogDllName = Path.GetDirectoryName(Application.ExecutablePath)
-                CatalogDllName += "\" + DllName + ".dll"
+                ' Like the constructors, this builds the path from this assembly's folder.
+                CatalogDllName = Assembly.GetExecutingAssembly().Location
+                CatalogDllName = CatalogDllName.Substring(0, CatalogDllName.LastIndexOf("TaxCatalog.dll"))
+                CatalogDllName += DllName + ".dll"
 
                 Dim asm As Reflection.Assembly = Reflection.Assembly.LoadFrom(CatalogDllName)
 
