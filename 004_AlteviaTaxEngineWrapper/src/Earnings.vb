@@ -449,6 +449,7 @@ Partial Friend Class alteviaEarningsWrapper
 		If ObjId = pbTaxObjId.Fed Then
 			Tot = 0
 			Count = 0
+			Dim SavedAllocated() As Double = CType(mFedPreTaxPlansAllocated.Clone(), Double())
 			For Each el In mEarnings.mFedFlatRateLines
 				s = ""
 				PreTaxAmt = GetFedAllocation(el)
@@ -467,6 +468,7 @@ Partial Friend Class alteviaEarningsWrapper
 				End If
 				Desc.Add(s)
 			Next
+			Array.Copy(SavedAllocated, mFedPreTaxPlansAllocated, SavedAllocated.Length)
 			' The total line is added only when more than one line had tax. The stored total is
 			' returned, not Tot.
 			If Count > 1 Then
@@ -477,6 +479,7 @@ Partial Friend Class alteviaEarningsWrapper
 		Else
 			Tot = 0
 			Count = 0
+			Dim SavedAllocated() As Double = CType(mEarnings.mStatePreTaxPlansAllocated.Clone(), Double())
 			For Each el In mEarnings.mStateFlatRateLines
 				s = ""
 				PreTaxAmt = mEarnings.GetStateAllocation(el)
@@ -495,6 +498,7 @@ Partial Friend Class alteviaEarningsWrapper
 				End If
 				Desc.Add(s)
 			Next
+			Array.Copy(SavedAllocated, mEarnings.mStatePreTaxPlansAllocated, SavedAllocated.Length)
 			If Count > 1 Then
 				s = String.Format("Total Flat Rate Tax is {0:C}", Tot)
 				Desc.Add(s)

@@ -24,7 +24,7 @@ Friend Class alteviaEarnings
     Private mGrossUpLine As Integer = -1
     Private mPreTaxRecognizer As IPreTaxRecognizer
     Private mStateExcludedAmts(15) As Double
-    Private mStatePreTaxPlansAllocated(5) As Double
+    Friend mStatePreTaxPlansAllocated(5) As Double
     Private mStateNonTaxableEarnings As Double
     Private mStateFlatRateExcluded As Double
     Private mStateFlatRateTax As Double
