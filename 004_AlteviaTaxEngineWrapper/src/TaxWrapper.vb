@@ -196,7 +196,7 @@ Partial Public Class TaxWrapper
                     ' Medicare is taken as the entry right after SS and the surtax as the one
                     ' after that. The FedMediCare and surtax properties depend on this order.
                     mMCIndex = I + 1
-                    If mMCIndex < TheTaxObj.EmployeeTaxes.Count + 1 Then mMCSurTaxIndex = I + 2
+                    If mMCIndex < TheTaxObj.EmployeeTaxes.Count - 1 Then mMCSurTaxIndex = I + 2 Else mMCSurTaxIndex = -1
                     Exit For
                 End If
             Next
@@ -285,6 +285,7 @@ Partial Public Class TaxWrapper
             mEarningsWrapper.FedTaxObj = DirectCast(GetTaxObj(pbTaxObjId.Federal), IFedTaxObj)
             If mStateTaxObj IsNot Nothing Then
                 mStateTaxObj = GetTaxObj(mStateTaxObj.TaxObjId)
+                RelinkStateTaxes()
             End If
         End Set
     End Property
@@ -299,6 +300,7 @@ Partial Public Class TaxWrapper
             mEarningsWrapper.FedTaxObj = DirectCast(GetTaxObj(pbTaxObjId.Federal), IFedTaxObj)
             If mStateTaxObj IsNot Nothing Then
                 mStateTaxObj = GetTaxObj(mStateTaxObj.TaxObjId)
+                RelinkStateTaxes()
             End If
         End Set
     End Property
@@ -385,6 +387,24 @@ Partial Public Class TaxWrapper
                 End Select
             Next
         End With
+    End Sub
+    ''' <summary>
+    ''' After SelectState has run, points the earnings recognizer and the local-tax list at the
+    ''' current state object.
+    ''' </summary>
+    Private Sub RelinkStateTaxes()
+        If mOtherTaxes Is Nothing OrElse mStateTaxObj Is Nothing Then Exit Sub
+        mEarningsWrapper.mEarnings.PreTaxRecognizer = DirectCast(mStateTaxObj, TaxObjects.alteviaTaxObject).PreTaxRecognizerWh
+        mOtherTaxes = New TaxObjects.alteviaTaxes
+        mHasOtherTaxes = False
+        For Each TheTax As ITax In mStateTaxObj.EmployeeTaxes
+            Select Case TheTax.TaxDescription.TaxType
+                Case pbTaxType.Withholding, pbTaxType.Exemption
+                Case Else
+                    mHasOtherTaxes = True
+                    mOtherTaxes.Add(CType(TheTax, TaxObjects.alteviaTax))
+            End Select
+        Next
     End Sub
 #End Region
 #Region " NetPay "
@@ -624,6 +644,7 @@ Partial Public Class TaxWrapper
             ' Gives up after 60 tries. Net pay is left unlocked and the last tried amount stays on
             ' the gross-up line.
             If Cycle > 60 Then
+                mDescribeCalc = PrevDesc
                 mDoingGrossup = False
                 mNetPayLocked = False
                 RaiseEvent CalcCompleted()
@@ -1359,7 +1380,13 @@ Partial Public Class TaxWrapper
     'OTax3
     Public WriteOnly Property StLocTax3Rate() As Double
         Set(ByVal Value As Double)
-            If mHasOtherTaxes AndAlso mOtherTaxes.Count > 2 Then mOtherTaxes(2).OverRideRate = Value
+            If mHasOtherTaxes AndAlso mOtherTaxes.Count > 2 Then
+                If CkRate(Value) Then
+                    mOtherTaxes(2).OverRideRate = Value
+                Else
+                    SetError(pbError.RateNonPct)
+                End If
+            End If
         End Set
     End Property
     Public ReadOnly Property StLocTax3TaxablelEarn() As Double
@@ -1396,7 +1423,13 @@ Partial Public Class TaxWrapper
     'OTax4
     Public WriteOnly Property StLocTax4Rate() As Double
         Set(ByVal Value As Double)
-            If mHasOtherTaxes AndAlso mOtherTaxes.Count > 3 Then mOtherTaxes(3).OverRideRate = Value
+            If mHasOtherTaxes AndAlso mOtherTaxes.Count > 3 Then
+                If CkRate(Value) Then
+                    mOtherTaxes(3).OverRideRate = Value
+                Else
+                    SetError(pbError.RateNonPct)
+                End If
+            End If
         End Set
     End Property
     Public ReadOnly Property StLocTax4TaxablelEarn() As Double
@@ -1526,6 +1559,7 @@ Partial Public Class TaxWrapper
             Dim NewStateTaxObj As ITaxObject = GetTaxObj(mStateTaxObj.TaxObjId)
             If NewStateTaxObj.EffectiveDate <> mStateTaxObj.EffectiveDate Or NewStateTaxObj.ImplementationDate <> mStateTaxObj.ImplementationDate Then
                 mStateTaxObj = NewStateTaxObj
+                RelinkStateTaxes()
             End If
         End If
     End Sub
@@ -1567,9 +1601,9 @@ Partial Public Class TaxWrapper
                 .PromptValues(CntrInner) = .TaxDescription.UIPrompts.Item(CntrInner).DeftValue
             Next
         End With
-        ' Federal entries 1 to 3 get a shorter reset than withholding, so the federal object is
-        ' expected to hold at least four taxes.
-        For CntrOuter = 1 To 3 'skip over the w/h
+        ' Federal entries 1 to 3, and the Medicare surtax entry when present, get a shorter reset
+        ' than withholding, so the federal object is expected to hold at least four taxes.
+        For CntrOuter = 1 To System.Math.Max(3, mMCSurTaxIndex) 'skip over the w/h
             With mFedTaxObj.EmployeeTaxes.Item(CntrOuter)
                 .Tax = 0
                 .TaxableEarnings = 0
@@ -1620,7 +1654,7 @@ Partial Public Class TaxWrapper
         RaiseEvent CalcCompleted()
     End Sub
     Public Function GetErrorDesc(ByVal ErrCode As Integer) As String
-        Dim Src As String = ErrCode.ToString
+        Dim Src As String = CType(ErrCode, pbError).ToString
         Dim SB As New System.Text.StringBuilder
         For Each C As Char In Src
             If Char.IsUpper(C) Then SB.Append(" ")
@@ -1826,6 +1860,7 @@ Partial Public Class TaxWrapper
         RVal.FedTaxObj.PayPeriodMgr = RVal.PayPeriodMgr
         RVal.StateTaxObj.PayPeriodMgr = RVal.PayPeriodMgr
         RVal.mEarningsWrapper.FedTaxObj = CType(RVal.FedTaxObj, IFedTaxObj)
+        RVal.RelinkStateTaxes()
         Return RVal
     End Function
 
