@@ -247,7 +247,7 @@ Friend Class alteviaEarningsLines
    End Property
 
    Friend Function BaseRef() As ObjectModel.KeyedCollection(Of String, alteviaEarningsLine)
-      Return CType(CObj(Dictionary), ObjectModel.KeyedCollection(Of String, alteviaEarningsLine))
+      Return Me
    End Function
 
    Function Count() As Integer Implements pb.IEarningsLines.Count
