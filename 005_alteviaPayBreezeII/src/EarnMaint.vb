@@ -86,53 +86,51 @@ Friend Class EarnMaint
             FedCheckedListBox.SetItemChecked(0, .FedXWH)
             FedCheckedListBox.SetItemChecked(1, .FedXSocSec)
             FedCheckedListBox.SetItemChecked(2, .FedXMediCare)
-            ' Exit Sub leaves Init entirely, so the Loading flag and Calculate below are skipped
-            ' when there are no state taxes.
-            If pbGlobal.gEngine.StateTaxObj.EmployeeTaxes.Count() = 0 Then
-                ' do nothing
-                Exit Sub
-            End If
+            ' The state section is skipped when the state has no taxes; the Loading flag and
+            ' Calculate after it still run.
+            If pbGlobal.gEngine.StateTaxObj.EmployeeTaxes.Count() > 0 Then
 
-            Dim j As Integer = 0
-            ' j = 1 makes the loop below skip the withholding row.
-            If pbGlobal.gEngine.StHasWHTax Then
-                StateCheckedListBox.SetItemChecked(0, .StateXWH)
-                j = 1
-            Else
-                StateFlatCheckBox.Enabled = False
-            End If
-            ExStateCheckBox.Checked = .StateNonTaxable
-            StateFlatCheckBox.Checked = .StateUseFlatRate
-            Select Case .StateFlatRateMethod
-                Case 0
-                    StateSupRadioButton.Checked = True
-                Case 1
-                    StateBonusRadioButton.Checked = True
-                Case 2
-                    StateHiBracketRadioButton.Checked = True
-                Case 3
-                    StateOtherFlatRadioButton.Checked = True
-                Case Else
-                    StateSupRadioButton.Checked = True
-                    ' Same reset as the federal method, so the row and the buttons agree.
-                    .StateFlatRateMethod = 0
-            End Select
-            ' The loop starts at j to skip the withholding row when it is present. i + 1 - j gives
-            ' the other-tax number. With withholding (j = 1), i = 1 gives 1 and maps to
-            ' StateXOther1. Without it (j = 0), i = 0 also gives 1.
-            For i As Integer = j To pbGlobal.gEngine.StateTaxObj.EmployeeTaxes.Count() - 1
-                ' without a withholding item the first item is other tax 1
-                Select Case i + 1 - j
-                    Case 0, 1
-                        StateCheckedListBox.SetItemChecked(i, .StateXOther1)
+                Dim j As Integer = 0
+                ' j = 1 makes the loop below skip the withholding row.
+                If pbGlobal.gEngine.StHasWHTax Then
+                    StateCheckedListBox.SetItemChecked(0, .StateXWH)
+                    j = 1
+                Else
+                    StateFlatCheckBox.Enabled = False
+                End If
+                ExStateCheckBox.Checked = .StateNonTaxable
+                StateFlatCheckBox.Checked = .StateUseFlatRate
+                Select Case .StateFlatRateMethod
+                    Case 0
+                        StateSupRadioButton.Checked = True
+                    Case 1
+                        StateBonusRadioButton.Checked = True
                     Case 2
-                        StateCheckedListBox.SetItemChecked(i, .StateXOther2)
+                        StateHiBracketRadioButton.Checked = True
                     Case 3
-                        StateCheckedListBox.SetItemChecked(i, .StateXOther3)
-                    Case 4
-                        StateCheckedListBox.SetItemChecked(i, .StateXOther4)
+                        StateOtherFlatRadioButton.Checked = True
+                    Case Else
+                        StateSupRadioButton.Checked = True
+                        ' Same reset as the federal method, so the row and the buttons agree.
+                        .StateFlatRateMethod = 0
                 End Select
-            Next
+                ' The loop starts at j to skip the withholding row when it is present. i + 1 - j gives
+                ' the other-tax number. With withholding (j = 1), i = 1 gives 1 and maps to
+                ' StateXOther1. Without it (j = 0), i = 0 also gives 1.
+                For i As Integer = j To pbGlobal.gEngine.StateTaxObj.EmployeeTaxes.Count() - 1
+                    ' without a withholding item the first item is other tax 1
+                    Select Case i + 1 - j
+                        Case 0, 1
+                            StateCheckedListBox.SetItemChecked(i, .StateXOther1)
+                        Case 2
+                            StateCheckedListBox.SetItemChecked(i, .StateXOther2)
+                        Case 3
+                            StateCheckedListBox.SetItemChecked(i, .StateXOther3)
+                        Case 4
+                            StateCheckedListBox.SetItemChecked(i, .StateXOther4)
+                    End Select
+                Next
+            End If
         End With
         ' engine was ran based on unmodified defaults above when this window was invoked
         ' Accurate Defaults are now present so Calculate is run to correctly sync the Tax Cls in Engine with Earning Types obj
