@@ -90,6 +90,7 @@ Partial Public Class PayBreeze
             My.Settings.Save()
             On Error Resume Next
             My.Settings.Upgrade()
+            On Error GoTo 0
         End If
 
         Dim path As String = My.Application.Info.DirectoryPath
@@ -198,7 +199,7 @@ Partial Public Class PayBreeze
     Private Sub RestoreDefaults()
         ' The font is only reapplied when the saved font differs from 7.8 pt Regular. The form is
         ' set to the default size before the font change, and the saved size is applied afterward.
-        If (My.Settings.CurFont.Size <> 7.8 OrElse My.Settings.CurFont.Style <> FontStyle.Regular) Then
+        If (My.Settings.CurFont.Size <> 7.8F OrElse My.Settings.CurFont.Style <> FontStyle.Regular) Then
             Size = My.Settings.DeftSize
             pbGlobal.ChangeFont(Me, My.Settings.CurFont)
             Size = My.Settings.CurSize
