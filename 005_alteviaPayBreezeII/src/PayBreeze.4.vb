@@ -45,7 +45,7 @@ Partial Public Class PayBreeze
             If pbGlobal.gValidStates.TryGetValue("CO", StateInfo) Then
                 StateInfo.RoundingApplies = True
                 My.Settings.ResetCORounding = False
-                If Not My.Settings.RoundedStates.Contains("CO") Then
+                If My.Settings.RoundedStates <> "Not" AndAlso Not My.Settings.RoundedStates.Contains("CO") Then
                     My.Settings.RoundedStates &= "CO,"
                 End If
             End If
@@ -212,6 +212,7 @@ Partial Public Class PayBreeze
                             pbGlobal.gPreTaxPlans.Remove(rin)
                         Next
                         PreTaxPanel.Controls.Remove(ThisSplitRow)
+                        ThisSplitRow.Dispose()
 
                         ' Removing the row shrinks Controls, so the indexes left in this For are
                         ' stale. Exit and rescan on the next While pass.
