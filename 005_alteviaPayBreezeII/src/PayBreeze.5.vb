@@ -77,6 +77,7 @@ Partial Public Class PayBreeze
                     Ctl = New pbUpDown(mEngine, P, t, Me.Font)
                     AddHandler DirectCast(Ctl, pbUpDown).OnNeedArrowKeys, AddressOf OnArrowKeysNeeded
                     AddHandler DirectCast(Ctl, pbUpDown).OnDontNeedArrowKeys, AddressOf OnArrowKeysNotNeeded
+                    Panel.Controls.Add(Ctl)
                 Case pbPromptType.Text, pbPromptType.Box
                     Ctl = New pbAmount(mEngine, P, t, Me.Font)
                     Panel.Controls.Add(Ctl)
@@ -372,6 +373,7 @@ Partial Public Class PayBreeze
         Dim R As New TaxTableViewer(TheResults)
         ' Results are shown modally, while tax tables open modeless, so several can stay open.
         R.ShowDialog()
+        R.Dispose()
     End Sub
     Private Sub OnDisplayTaxTable(ByVal TheTaxTable As String())
         Dim T As New TaxTableViewer(TheTaxTable)
@@ -444,6 +446,7 @@ Partial Public Class PayBreeze
             mEngine.Loading = False
             mEngine.Calculate()
         End If
+        S.Dispose()
     End Sub
     Private Sub VisitedSetScreen(ByVal ScreenSetting As pbSetScreen)
         Dim FntSize As Integer = CInt(ScreenSetting.FontNumericUpDown.Value)
@@ -469,6 +472,7 @@ Partial Public Class PayBreeze
             FedFlowLayoutPanel.Controls.Clear()
             StateFlowLayoutPanel.Controls.Clear()
             ChangeFont(Me, NewFont)
+            Dim OldFontSize As Single = My.MySettings.Default.CurFont.Size
             My.MySettings.Default.CurFont = NewFont
             gCurrentFont = NewFont
             ConfigureFedSetup()
@@ -478,7 +482,7 @@ Partial Public Class PayBreeze
             Dim ITOInfo As ITaxObjInfo = DirectCast(StateComboBox.SelectedItem, ITaxObjInfo)
             ConfigureStateResults(ITOInfo)
             'Resize Window if necessary
-            If NewFont.Size = My.MySettings.Default.CurFont.Size Then
+            If NewFont.Size = OldFontSize Then
                 Size = My.MySettings.Default.CurSize
             End If
         End If
