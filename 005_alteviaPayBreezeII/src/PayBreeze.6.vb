@@ -24,6 +24,7 @@ Partial Public Class PayBreeze
         End If
         Dim A501 As New Analyse401(mEngine)
         A501.ShowDialog()
+        A501.Dispose()
     End Sub
     Private Sub W4ToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles W4ToolStripButton.Click
         If mEngine.Earnings.TotalEarnings <= 0 Then
@@ -32,6 +33,7 @@ Partial Public Class PayBreeze
         End If
         Dim W4dlg As New W4(mEngine)
         W4dlg.ShowDialog()
+        W4dlg.Dispose()
     End Sub
 
     Private Sub ResetToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetToolStripButton.Click, _
@@ -42,14 +44,17 @@ Partial Public Class PayBreeze
 
     Private Sub LockToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LockToolStripButton.Click
 
-        ' Only this button's caption is updated; the lock state itself lives in mLockableControl.
+        ' The button and the Freeze menu item captions are both updated; the lock state itself lives
+        ' in mLockableControl.
         Dim tsb As ToolStripButton = DirectCast(sender, ToolStripButton)
         If mLockableControl.Locked Then
             mLockableControl.Locked = False
             tsb.Text = "Lock"
+            FreezeToolStripMenuItem.Text = "Freeze"
         Else
             mLockableControl.Locked = True
             tsb.Text = "Un-Lock"
+            FreezeToolStripMenuItem.Text = "Un-Freeze"
         End If
     End Sub
 
@@ -58,9 +63,11 @@ Partial Public Class PayBreeze
         If mLockableControl.Locked Then
             mLockableControl.Locked = False
             tsb.Text = "Freeze"
+            LockToolStripButton.Text = "Lock"
         Else
             mLockableControl.Locked = True
             tsb.Text = "Un-Freeze"
+            LockToolStripButton.Text = "Un-Lock"
         End If
     End Sub
 
@@ -118,6 +125,7 @@ Partial Public Class PayBreeze
     EmployeeToolStripButton.Click
         Dim employeeform As New Employee
         employeeform.ShowDialog()
+        employeeform.Dispose()
     End Sub
 
     Private Sub PasteToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripButton.Click, PasteValueToolStripMenuItem.Click
@@ -141,6 +149,7 @@ Partial Public Class PayBreeze
         mEngine.Calculate()
         Dim datadialog As New EarnTypeDelete
         datadialog.ShowDialog()
+        datadialog.Dispose()
 
     End Sub
 
@@ -182,6 +191,7 @@ Partial Public Class PayBreeze
         Next
         Dim ddedit As New DedDelete
         ddedit.ShowDialog()
+        ddedit.Dispose()
     End Sub
 
 
@@ -198,6 +208,7 @@ Partial Public Class PayBreeze
     Private Sub AboutPayBreezeIIToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutPayBreezeIIToolStripMenuItem.Click
         Dim aboutbx As New PbAbout
         aboutbx.ShowDialog()
+        aboutbx.Dispose()
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
@@ -241,8 +252,8 @@ Partial Public Class PayBreeze
     Private Sub DumpTaxTablesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DumpTaxTablesToolStripMenuItem.Click
         Dim D As New DumpTaxTables
 
-        If D.ShowDialog = Windows.Forms.DialogResult.Cancel Then Return
-        If D.StatesCheckedListBox.CheckedItems.Count = 0 Then Return
+        If D.ShowDialog = Windows.Forms.DialogResult.Cancel Then D.Dispose() : Return
+        If D.StatesCheckedListBox.CheckedItems.Count = 0 Then D.Dispose() : Return
 
         ' Make a copy of the current engine so our selections don't impact original engine used for processing
         Dim TaxObj As TaxWrapper = mEngine.Clone
@@ -317,6 +328,7 @@ Partial Public Class PayBreeze
             ' Each selected entry becomes one string array, in checked order, for the viewer.
             TaxTables.Add(TaxTableLines.ToArray)
         Next
+        D.Dispose()
 
         Dim TTV As New TaxTableViewer(TaxTables)
         TTV.Show()
@@ -364,13 +376,14 @@ Partial Public Class PayBreeze
         If Combo.SelectedIndex = pbPeriodWorked.Other Then
             Dim OtherPeriodDlg As New OtherPayPeriodDialog
             ' Cancel, an empty quantity or a quantity of 0 or less puts the selection back.
-            If OtherPeriodDlg.ShowDialog() = System.Windows.Forms.DialogResult.Cancel OrElse OtherPeriodDlg.QuantityTextBox.Text = "" OrElse (OtherPeriodDlg.Quantity) <= 0 Then PeriodComboBox.SelectedIndex = mSelectedIndex : Return
+            If OtherPeriodDlg.ShowDialog() = System.Windows.Forms.DialogResult.Cancel OrElse OtherPeriodDlg.QuantityTextBox.Text = "" OrElse (OtherPeriodDlg.Quantity) <= 0 Then OtherPeriodDlg.Dispose() : PeriodComboBox.SelectedIndex = mSelectedIndex : Return
             ' Any earlier custom entry is removed first, so only one custom item sits after the
             ' standard names.
             If Combo.Items.Count > mEngine.PayPeriodMgr.PeriodNames.Length Then
                 Combo.Items.RemoveAt(Combo.Items.Count - 1)
             End If
             mEngine.PayPeriodMgr.SetOtherPeriod(OtherPeriodDlg.Quantity, OtherPeriodDlg.Units)
+            OtherPeriodDlg.Dispose()
             Combo.Items.Add(mEngine.PayPeriodMgr.ToString)
 
             ' Changing SelectedIndex here raises this event again for the appended item.
