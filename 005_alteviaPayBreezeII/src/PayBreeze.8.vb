@@ -669,8 +669,10 @@ Partial Public Class PayBreeze
       ' the current y.
       rtbm.SelectedRtf = pbGlobal.gPayee.Memo
       RTFSupport.RichTextBoxPrint(rtbm, 0, rtbm.TextLength, e, y)
+      rtbm.Dispose()
     End If
     y += lineH
+    sf.Dispose()
   End Sub
 
 
