@@ -36,7 +36,7 @@ Partial Public Class PayBreeze
         Dim RateColHead As String = "[ - - Rate - - ]"
         Dim RateWd As Single = g.MeasureString(RateColHead, fBold).Width
         Dim MidColHead As String = "[-Hours / Units-]"
-        Dim MidWd As Single = g.MeasureString(MidColHead, f).Width
+        Dim MidWd As Single = g.MeasureString(MidColHead, fBold).Width
         ' The rate and hours columns follow the measured header widths, with one space between
         ' them. MaxX, the right edge of the hours column, is where every right-aligned label ends.
         Dim RateColX As Single = lm + ColHeadWd + g.MeasureString(" ", fBold).Width
@@ -429,9 +429,10 @@ Partial Public Class PayBreeze
         If gPayee.Memo <> "" Then
             ' The memo holds RTF. A RichTextBox that is never shown parses it, and printing starts
             ' at the current y.
-            Dim rt As New RichTextBox
-            rt.SelectedRtf = gPayee.Memo
-            RTFSupport.RichTextBoxPrint(rt, 0, rt.TextLength, e, y)
+            Using rt As New RichTextBox
+                rt.SelectedRtf = gPayee.Memo
+                RTFSupport.RichTextBoxPrint(rt, 0, rt.TextLength, e, y)
+            End Using
         End If
 
     End Sub
