@@ -120,7 +120,7 @@ Partial Class TaxTables
         'Button2
         '
         Me.Button2.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.Button2.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Button2.DialogResult = System.Windows.Forms.DialogResult.None
         Me.Button2.Location = New System.Drawing.Point(444, 4)
         Me.Button2.Margin = New System.Windows.Forms.Padding(4)
         Me.Button2.Name = "Button2"
