@@ -549,7 +549,7 @@ Public Class W4
                 Case CalcType.City
                     YTD = CityYTDPbNumTextBox.DoubleValue
             End Select
-            MaxLines = (e.MarginBounds.Bottom - TextTop) / lineheight
+            MaxLines = Math.Floor((e.MarginBounds.Bottom - TextTop) / lineheight)
             Dim ResultsLeft As Integer = W4Report(W4ReportIndex).Amounts.Count - ResultsPrinted
             ' Rows fill column by column. When the rest fit on this page, they are spread evenly
             ' and the first ResultsLeft Mod ColsPerPage columns take one extra; 23 rows over 4
@@ -674,6 +674,7 @@ Public Class W4
         outstr = String.Format("{0:N} more Checks", RemainigChecks)
 
         TextTop += lineheight * 2
+        FontDate.Dispose()
         Return TextTop
 
 
@@ -747,6 +748,9 @@ Public Class W4
         Next
 
         y += 1.5 * lineheight
+        sf.Dispose()
+        Head1Font.Dispose()
+        Head2Font.Dispose()
         Return y
     End Function
     ''' <summary>
@@ -920,7 +924,7 @@ Public Class W4
         ' RemainigChecks is set only in ValueChanged, so these Value assignments are what give it
         ' a first value.
         If Now.Year = Yr Then
-            NextChkDateTimePicker.Value = Now
+            NextChkDateTimePicker.Value = Now.Date
         Else
             NextChkDateTimePicker.Value = NextChkDateTimePicker.MinDate
         End If
@@ -952,10 +956,12 @@ Public Class W4
 
     Private Sub PageToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PageToolStripButton.Click
         Dim OldPrtArea As RectangleF = W4PrintDocument.DefaultPageSettings.PrintableArea
+        Dim OldMargins As System.Drawing.Printing.Margins = CType(W4PrintDocument.DefaultPageSettings.Margins.Clone, System.Drawing.Printing.Margins)
 
         PageSetupDialog1.ShowDialog()
-        ' As with the printer button, layouts are rebuilt if the printable area changed.
-        If OldPrtArea <> W4PrintDocument.DefaultPageSettings.PrintableArea Then
+        ' As with the printer button, layouts are rebuilt if the printable area or margins changed.
+        If OldPrtArea <> W4PrintDocument.DefaultPageSettings.PrintableArea OrElse
+            Not OldMargins.Equals(W4PrintDocument.DefaultPageSettings.Margins) Then
             FedRptCols = Nothing
             StateRptCols = Nothing
             CityRptCols = Nothing
