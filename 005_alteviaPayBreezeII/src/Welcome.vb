@@ -6,14 +6,15 @@ Public NotInheritable Class Welcome
 
     Private WithEvents t As Timer
     Private Function FontExists(ByVal FontName As String) As Boolean
-        Dim fc As New Drawing.Text.InstalledFontCollection
-        Dim fn As FontFamily
-        For Each fn In fc.Families
-            ' Option Compare Text makes this name match case-insensitive.
-            If fn.Name = FontName Then
-                Return True
-            End If
-        Next
+        Using fc As New Drawing.Text.InstalledFontCollection
+            Dim fn As FontFamily
+            For Each fn In fc.Families
+                ' Option Compare Text makes this name match case-insensitive.
+                If fn.Name = FontName Then
+                    Return True
+                End If
+            Next
+        End Using
 
         Return False
     End Function
