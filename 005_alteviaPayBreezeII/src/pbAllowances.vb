@@ -18,7 +18,9 @@ Public Class pbAllowances
         mTax = Tax
 
         Me.AllowLabel.Text = Prompt.Desc
-        MaxWidth = AllowLabel.CreateGraphics.MeasureString(Prompt.Desc, AllowLabel.Font).ToSize.Width + 10
+        Using g As Graphics = AllowLabel.CreateGraphics
+            MaxWidth = g.MeasureString(Prompt.Desc, AllowLabel.Font).ToSize.Width + 10
+        End Using
         Me.Width = MaxWidth
 
         ' mEngine and mTax are assigned first because clamping Value to new bounds can raise
