@@ -71,14 +71,19 @@ Public Class pbAmount
 #End Region 'Properties
 
     Private Sub SetMaxWidth()
-        Me.MaxWidth = AmtLabel.CreateGraphics.MeasureString(Prompt.Desc, AmtLabel.Font).ToSize.Width + 10
+        Using LblGraphics As Graphics = AmtLabel.CreateGraphics
+            Me.MaxWidth = LblGraphics.MeasureString(Prompt.Desc, AmtLabel.Font).ToSize.Width + 10
+        End Using
         Dim TmpStr As String
         If Me.IsRate Then                'Contains a Rate
             TmpStr = Format(99.99999, mRateFormat)
         Else                             'Contains an Amount
             TmpStr = Format(9999999.99, mAmtFormat)
         End If
-        Dim ValWith As Integer = AmtPbNumTextBox.CreateGraphics.MeasureString(TmpStr, AmtPbNumTextBox.Font).ToSize.Width
+        Dim ValWith As Integer
+        Using TxtGraphics As Graphics = AmtPbNumTextBox.CreateGraphics
+            ValWith = TxtGraphics.MeasureString(TmpStr, AmtPbNumTextBox.Font).ToSize.Width
+        End Using
         ' Uses whichever is wider, the label or the sample value.
         Me.MaxWidth = Math.Max(Me.MaxWidth, ValWith)
         Me.Width = Me.MaxWidth
