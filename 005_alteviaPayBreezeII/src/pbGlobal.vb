@@ -295,7 +295,11 @@ Module pbGlobal
             MsgBox("Unable to retrieve browser key information from the registry.")
             Return ""
         End If
-        mBrowserLoc = RegKey.GetValue("")
+        Try
+            mBrowserLoc = RegKey.GetValue("")
+        Finally
+            RegKey.Close()
+        End Try
         If mBrowserLoc Is Nothing Then
             MsgBox("Unable to retrieve default browser information from the registry.")
             Return ""
