@@ -98,6 +98,7 @@ Public Class pbNumTextBox
             EvalForm.Expr = Me.Text
             ' The text is replaced only when the dialog closes with OK.
             If EvalForm.ShowDialog = System.Windows.Forms.DialogResult.OK Then Me.Text = EvalForm.Expr
+            EvalForm.Dispose()
             e.Handled = True
         ElseIf e.KeyChar.ToString = Chr(7) Then
             'processing ctrl-G
@@ -194,7 +195,7 @@ Public Class pbNumTextBox
             'Add the new Character At the place where user has done the selection
             If SelectionLength > 0 Then
                 TempTextBox = Me.Text
-                TempTextBox = Replace(TempTextBox, SelectedText, newKey.ToString)
+                TempTextBox = TempTextBox.Remove(SelectionStart, SelectionLength).Insert(SelectionStart, newKey.ToString)
             ElseIf SelectionStart < TextLength Then
                 TempTextBox = Me.Text.Insert(SelectionStart, newKey.ToString)
             Else
@@ -209,12 +210,12 @@ Public Class pbNumTextBox
         ' is refused, while 99.8 is accepted.
         If Char.IsDigit(newKey) Then
             If mIsRate Then
-                If Math.Abs(CDbl(TempTextBox)) >= 99.9 Then
+                If Math.Abs(CDbl(TempTextBox.Replace(negativeSign, ""))) >= 99.9 Then
                     pbGlobal.GiveError(pbGlobal.pbError.pbRateToLarge)
                     Exit Sub
                 End If
             Else
-                If Math.Abs(CDbl(TempTextBox)) >= 10000000000.0 Then
+                If Math.Abs(CDbl(TempTextBox.Replace(negativeSign, ""))) >= 10000000000.0 Then
                     pbGlobal.GiveError(pbGlobal.pbError.pbAmtToLarge)
                     Exit Sub
                 End If
