@@ -23,7 +23,9 @@ Public Class pbPickListSelector : Inherits altevia.PayBreezeII.pbUIUserControl
         ChangeFont(Controls, fnt)
         ' The caption width is the starting minimum, so the control is never narrower than its
         ' label.
-        MaxWidth = StatusLabel.CreateGraphics.MeasureString(Prompt.Desc, StatusLabel.Font).ToSize.Width
+        Using mg As System.Drawing.Graphics = StatusLabel.CreateGraphics
+            MaxWidth = mg.MeasureString(Prompt.Desc, StatusLabel.Font).ToSize.Width
+        End Using
         LoadCombo()
     End Sub
 
@@ -101,7 +103,7 @@ Public Class pbPickListSelector : Inherits altevia.PayBreezeII.pbUIUserControl
     ''' the list shows.
     ''' </summary>
     Private Sub pbPickListSelector_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
-        If CType(sender, System.Windows.Forms.Control).Visible Then
+        If CType(sender, System.Windows.Forms.Control).Visible AndAlso StatusComboBox.SelectedItem IsNot Nothing Then
             StatusComboBox_SelectedIndexChanged(StatusComboBox, EventArgs.Empty)
         End If
     End Sub
