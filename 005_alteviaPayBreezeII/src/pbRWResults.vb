@@ -63,7 +63,7 @@ Public Class pbRWResults
         ' the menu to the text box.
         MyBase.Bindit(BS, Prop, True)
 
-        InitializeComponent()
+        If ResultsContextMenu Is Nothing Then InitializeComponent()
 
         AddHandler mBinding.Parse, AddressOf OnResultsWrite
         mEngine = DirectCast(BS.DataSource, Altevia.TaxEngine.Wrapper.TaxWrapper)
