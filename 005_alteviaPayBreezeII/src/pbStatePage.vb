@@ -44,9 +44,8 @@ Public Class pbStatePage
 
         mStateResultsInUse.Clear()
 
-        ' Removes everything in the panel, including StatePbYTD and any no-withholding notice
-        ' added by an earlier call.
-        StateFlowLayoutPanel.Controls.Clear()
+        ' Removes any no-withholding notice added by an earlier call.
+        StateFlowLayoutPanel.Controls.Remove(PayBreeze.NoStateWHLabel)
 
         mStateAEICControl = Nothing
 
