@@ -155,7 +155,7 @@ Public Class pbUIUserControl
                         CType(Me, pbAllowances).AllowNumericUpDown.Value = CDec(Val(value))
                     End If
                 Case pbPromptType.Number
-                    CType(Me, pbAllowances).AllowNumericUpDown.Value = CDec(Val(value))
+                    CType(Me, pbUpDown).AllowNumericUpDown.Value = CDec(Val(value))
                 Case pbPromptType.CurrencyAmt, pbPromptType.CurrencyAmtYTD, pbPromptType.Goal
                     CType(Me, pbAmount).AmtPbNumTextBox.Text = value
                 Case pbPromptType.Percent
