@@ -28,7 +28,9 @@ Public Class pbUpDown
         mTax = Tax
         Me.AllowLabel.Text = Prompt.Desc
         ' Label text width plus 10 pixels of margin; text measuring 61 pixels gives 71.
-        Me.MaxWidth = Me.AllowLabel.CreateGraphics.MeasureString(Prompt.Desc, Me.AllowLabel.Font).ToSize.Width + 10
+        Using g = Me.AllowLabel.CreateGraphics
+            Me.MaxWidth = g.MeasureString(Prompt.Desc, Me.AllowLabel.Font).ToSize.Width + 10
+        End Using
         Me.Width = Me.MaxWidth
         If Not Prompt.LowerBound Is Nothing Then
             Me.AllowNumericUpDown.Minimum = CDec(DirectCast(Prompt.LowerBound, Integer))
