@@ -32,7 +32,9 @@ Public Class pbYesNo
         YesNoLabel.Text = Prompt.Desc
         ChangeFont(Me.Controls, fnt)
 
-        Me.MaxWidth = YesNoLabel.CreateGraphics.MeasureString(Prompt.Desc, YesNoLabel.Font).ToSize.Width + 10
+        Using g As Graphics = YesNoLabel.CreateGraphics
+            Me.MaxWidth = g.MeasureString(Prompt.Desc, YesNoLabel.Font).ToSize.Width + 10
+        End Using
 
         'One will have to add the widths of both radio buttons. Some more margin
         'appear to be required too.
