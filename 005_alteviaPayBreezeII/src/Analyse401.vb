@@ -97,6 +97,7 @@ Friend Class Analyse401
     Private Sub SetupButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetupButton.Click
         Dim Setup As New Setup401Limits(Engine)
         Setup.ShowDialog()
+        Setup.Dispose()
         FillTable()
     End Sub
 End Class

@@ -251,6 +251,7 @@ Partial Public Class PayBreeze
                 mEngine.Calculate()
             End With
         End If
+        RevisionsForm.Dispose()
     End Sub
 
     Private Sub FlashButton(ByVal sender As Object, ByVal e As System.EventArgs) Handles FlashTimer.Tick
@@ -358,6 +359,7 @@ Partial Public Class PayBreeze
             If My.Settings.PrinterName <> "" Then SummaryEarnStatementPrintDocument.PrinterSettings.PrinterName = My.Settings.PrinterName
             Dim sf As New SummaryForm
             sf.ShowDialog()
+            sf.Dispose()
         End If
     End Sub
 

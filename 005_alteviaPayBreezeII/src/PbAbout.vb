@@ -12,12 +12,13 @@ Public NotInheritable Class PbAbout
     ''' Option Compare Text makes this name match case-insensitive.
     ''' </summary>
     Private Function FontExists(ByVal FontName As String) As Boolean
-        Dim InstalledFonts As New InstalledFontCollection
-        For Each Font As FontFamily In InstalledFonts.Families()
-            If Font.Name = FontName Then
-                Return True
-            End If
-        Next
+        Using InstalledFonts As New InstalledFontCollection
+            For Each Font As FontFamily In InstalledFonts.Families()
+                If Font.Name = FontName Then
+                    Return True
+                End If
+            Next
+        End Using
 
         Return False
     End Function
