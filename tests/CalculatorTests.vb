@@ -313,6 +313,24 @@ Public Class CalculatorTests
     End Sub
 
     <Fact>
+    Public Sub ADigitTypedInANumberBoxReplacesOnlyTheSelectionAndDropsASignItLandsBefore()
+        Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Try
+            Dim Box As pbNumTextBox = pbGlobal.gEarnLines(0).HoursPbNumTextBox
+            Box.Text = "55.00"
+            Box.Select(0, 1)
+            Invoke(Box, "OnKeyPress", New KeyPressEventArgs("3"c))
+            Assert.Equal("35.00", Box.Text)
+            Box.Text = "-5"
+            Box.Select(0, 0)
+            Invoke(Box, "OnKeyPress", New KeyPressEventArgs("3"c))
+            Assert.Equal("35", Box.Text)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AboutShowsTheEditionInTheBundledScriptFont()
         Dim Main As altevia.PayBreezeII.PayBreeze = StartMainWindow()
         Try

@@ -27,16 +27,18 @@ Public Class WindowsTests
 
     ''' <summary>
     ''' The picker's Load reads TaxWrapper.AllCatalogRevisions, which loads each catalog from beside
-    ''' Application.ExecutablePath: in tests the test host's folder, which holds none. So the 2026
-    ''' catalog's revisions are handed to the picker in that property's shape, and the main window's
-    ''' part after the dialog is not reached here.
+    ''' TaxCatalog.dll, also when the running executable is the test host elsewhere. The picker is
+    ''' not shown, so that list is handed to it, and the main window's part after the dialog is not
+    ''' reached here.
     ''' </summary>
     <Fact>
     Public Sub CatalogPickerListsTheRevisionsAndGivesTheChosenOne()
         Dim Main As altevia.PayBreezeII.PayBreeze = StartMainWindow()
         Try
             Using Picker As New Revisions
-                Picker.ListRevisions(New List(Of List(Of ICatalogRevision)) From {pbGlobal.gEngine.CatalogRevisions.ToList})
+                Dim AllRevisions As List(Of List(Of ICatalogRevision)) = pbGlobal.gEngine.AllCatalogRevisions
+                Assert.Equal({"2026-01"}, AllRevisions.Single.Select(Function(Revision) Revision.RevisionCode))
+                Picker.ListRevisions(AllRevisions)
                 Dim Year As TreeNode = Picker.RevisionsTreeView.Nodes.Cast(Of TreeNode).Single
                 Assert.Equal("2026", Year.Text)
                 Dim Rev As Revisions.Node = Year.Nodes.Cast(Of Revisions.Node).Single
