@@ -6,7 +6,6 @@ Imports Altevia.TaxEngine.Wrapper
 Imports System.IO
 Imports altevia.PayBreezeII.pbGlobal
 Imports altevia.PayBreezeII.PayeeType
-Imports altevia.StateConstants
 Imports System.Text
 
 Partial Public Class PayBreeze

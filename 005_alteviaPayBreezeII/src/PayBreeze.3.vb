@@ -1,6 +1,5 @@
 Option Compare Text
 
-Imports altevia.Edit.Keyboard
 Imports System.IO
 Imports Altevia.PayBreezeII.UserDataClasses
 Imports Altevia.TaxEngine.pbInterfaces

@@ -2,7 +2,6 @@ Option Compare Text
 
 Imports Altevia.TaxEngine.Wrapper
 Imports Altevia.TaxEngine.pbInterfaces
-Imports altevia.UserDataClasses.UserDataObjects
 
 Partial Public Class PayBreeze
     Inherits BaseWin

@@ -2,9 +2,7 @@ Option Compare Text
 
 Imports System.IO
 Imports altevia.TaxEngine.Wrapper
-Imports altevia.PBSupport
 Imports altevia.TaxEngine.pbInterfaces
-Imports altevia.PayBreezeII.PayBreeze.ViewType
 
 Partial Public Class PayBreeze
     Inherits BaseWin

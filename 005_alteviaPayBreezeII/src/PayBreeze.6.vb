@@ -9,7 +9,6 @@ Imports Altevia.TaxEngine.Wrapper
 Imports System.Diagnostics
 
 
-Imports PBSupport.ConfigWiz
 Imports System.Windows.Forms
 
 Partial Public Class PayBreeze

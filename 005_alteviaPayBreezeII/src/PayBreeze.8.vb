@@ -4,26 +4,7 @@ Imports System.Windows.Forms
 Imports System.Environment
 Imports System.Drawing.Color
 Imports System.Math
-Imports altevia.MathFunctions
-Imports altevia.Validation
-Imports altevia.TextBoxFormatting
-Imports altevia.TimeAndDate
-Imports Wrapper
-Imports altevia.Time
-Imports SharedSupport
-Imports altevia.PayBreezeBasicSupport
-Imports altevia.Wrapper
 Imports altevia
-Imports altevia.PayBreezeCOMDataWrapper
-Imports altevia.Statistics
-Imports EmployeesDC
-Imports OrgsDC
-Imports altevia.PayBreezeIIConstants
-Imports tobe = altevia.classInputTimeIntervalBreeze
-Imports AlteviaUserSupport
-Imports altevia.pbGlobal
-Imports altevia.database
-Imports ChkFlow = altevia.PayBreezeChkFlowLayerTypes
 Imports Altevia.TaxEngine.pbInterfaces
 
 Partial Public Class PayBreeze

@@ -1,15 +1,6 @@
 Option Compare Text
 
 Imports System.Drawing.Printing
-Imports altevia.IO
-Imports altevia.Globals
-Imports altevia.UserData
-Imports altevia.Globals.Constants
-Imports altevia.Globals.PayBreezeGlobals
-Imports altevia.Validation
-Imports altevia.PayBreezeII.NewPayBreeze
-Imports altevia.PayBreezeII.ReportEarnings
-Imports altevia.GpBase.TypeHelper
 Imports Forms = System.Windows.Forms
 Imports Wrapper = Altevia.TaxEngine.Wrapper
 

@@ -1,5 +1,4 @@
 Option Compare Text
-Imports Altevia.OrgTools
 Imports Altevia.TaxEngine.Wrapper
 Imports Altevia.TaxEngine.pbInterfaces
 

@@ -1,7 +1,6 @@
 Option Compare Text
 Imports Microsoft.Win32
 Imports System.IO
-Imports altevia.UtilityFunctions
 Imports altevia.PayBreezeII.pbSupport
 Imports altevia.PayBreezeII.UserDataClasses
 Imports Altevia.TaxEngine.Wrapper
