@@ -17,7 +17,7 @@ Friend Class EarnMaint
         SetUpStateCheckedListBox()
         Init()
     End Sub
-    ' Added 12/8/2015 - US3533 add option to not adjust taxable earnings for state other taxes
+    ' The option not to adjust taxable earnings for the state's other taxes.
     Private Sub SetUpStateCheckedListBox()
         Dim i As Integer = 0
         StateCheckedListBox.Items.Clear()

@@ -215,7 +215,6 @@ Partial Public Class PayBreeze
         If mEngine.Earnings.GrossUpLine = -1 Then Return    'leave early - no gross up line
         '   define the Gross Up line 
         '*******************************************************
-        Dim LineCount As Integer  'index
         Dim VisibleLines As Double
         Dim Counter As Integer = 0
         Dim Ht As Double

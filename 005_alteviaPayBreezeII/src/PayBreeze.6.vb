@@ -236,12 +236,12 @@ Partial Public Class PayBreeze
     End Sub
 
     Private Sub RevisionHistoryToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RevisionHistoryToolStripMenuItem.Click
-        Dim aboutbx As New RevHist
+        Dim RevHistForm As New RevHist
         ' The revision history window opens, modeless, only if its content loaded.
-        If aboutbx.RevHistLoaded = False Then
+        If RevHistForm.RevHistLoaded = False Then
             Return
         End If
-        aboutbx.Show()
+        RevHistForm.Show()
     End Sub
 
     ''' <summary>
