@@ -257,9 +257,9 @@ Public Class alteviaTaxObject
                                 'override the rate of the top bracket when the user entered a different one
                                 Dim BracketIndex As Integer = .SelectedDefinition.TaxTables(0).Count - 1
                                 ' The entry becomes the override only when it differs from the
-                                ' top bracket rate of the first table. Otherwise OverRideRate
-                                ' keeps its current value.
-                                If Pct <> .SelectedDefinition.TaxTables(0).Item(BracketIndex).TaxRate Then .OverRideRate = Pct
+                                ' top bracket rate of the first table. Otherwise the override is
+                                ' cleared, so the table rate applies.
+                                If Pct <> .SelectedDefinition.TaxTables(0).Item(BracketIndex).TaxRate Then .OverRideRate = Pct Else .OverRideRate = -1
                         End Select
                     End If
                     CalcEmployeeOtherTax(TheTax)
@@ -777,6 +777,7 @@ Public Class alteviaTaxObject
 
                         AmtOrPct = CDbl(.PromptValues(I))
                         .TaxableEarnings -= AmtOrPct
+                        If .TaxableEarnings < 0 Then .TaxableEarnings = 0
                         If AmtOrPct <> 0 Then
                             sDesc = String.Format("{0:C} reduced by {1:N2}({2}) is {3:C}", TEPre, AmtOrPct, UIPrompt.Desc, .TaxableEarnings)
                             .CalcDesc.Add(sDesc)

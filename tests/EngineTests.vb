@@ -38,6 +38,16 @@ Public Class EngineTests
         Assert.Equal(29.0, Engine.FedMediCareTax)
         Assert.Equal(0.0, Engine.StWH)
         Assert.Equal(2000 - 156.15 - 124 - 29, Engine.NetPay, 2)
+        ' A supplemental rate typed for Medicare, then typed back to the table's 1.45%, gives the table's rate again.
+        Dim MC As Altevia.TaxEngine.TaxObjects.alteviaTax = DirectCast(Engine.FedTaxObj.EmployeeTaxes(3), Altevia.TaxEngine.TaxObjects.alteviaTax)
+        MC.TaxDescription.UIPrompts.Add(New Altevia.TaxEngine.TaxObjects.alteviaPrompt(pbPromptType.SuppFixedPerPct, pbPromptSubType.Amount, pbPromptValueType.Rate, "Rate", 0.0145))
+        MC.SetValueSize(0)
+        MC.PromptValues(0) = 0.02
+        Engine.Calculate()
+        Assert.Equal(40.0, Engine.FedMediCareTax)
+        MC.PromptValues(0) = 0.0145
+        Engine.Calculate()
+        Assert.Equal(29.0, Engine.FedMediCareTax)
     End Sub
 
     <Fact>
@@ -118,5 +128,13 @@ Public Class EngineTests
         Engine.Calculate()
         Assert.Equal(Plain, New Double() {Engine.FedWH, Engine.FedSSTax, Engine.FedMediCareTax, Engine.StWH, Engine.StLocTax1Tax})
         Assert.Contains(Engine.FedTaxObj.EmployeeTaxes(0).CalcDesc, Function(Line) Line.Contains("annualized"))
+        ' Allowances given as a yearly amount above the yearly wages leave no taxable wages and no tax in both.
+        DirectCast(Engine.StateTaxObj.EmployeeTaxes(0).TaxDescription.UIPrompts(1), Altevia.TaxEngine.TaxObjects.alteviaPrompt).SubType = pbPromptSubType.Amount
+        Engine.StateTaxObj.EmployeeTaxes(0).PromptValues(1) = 60000
+        Engine.Calculate()
+        Assert.Equal(0.0, Engine.StWH)
+        Engine.DescribeCalc = False
+        Engine.Calculate()
+        Assert.Equal(0.0, Engine.StWH)
     End Sub
 End Class
