@@ -164,6 +164,7 @@ Partial Friend Class EarnOpt
             If gEngine.StateTaxObj.EmployeeTaxes.Count = 0 Then
                 gEngine.Loading = False
                 gEngine.Calculate()
+                If Not gEarnTypes.AllowTemporaryChanges Then ImputedPanel.Enabled = False : FedGroupBox.Enabled = False
                 Exit Sub
             End If
             Dim i As Integer = 0

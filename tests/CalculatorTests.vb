@@ -76,6 +76,8 @@ Public Class CalculatorTests
     <Fact>
     Public Sub EarnOptExclusionFromFederalWithholdingLowersFederalTaxableEarnings()
         Dim Main As altevia.PayBreezeII.PayBreeze = StartWithPaycheck()
+        Dim State As Integer = Main.StateComboBox.SelectedIndex
+        Dim ReadOnlyFlag As Reflection.FieldInfo = GetType(altevia.PayBreezeII.UserDataClasses.UserDataList).GetField("mReadOnly", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Try
             Dim Line As pbEarnLine = pbGlobal.gEarnLines(1)
             Line.DescTextBox.Text = "Calc test tips"
@@ -89,7 +91,18 @@ Public Class CalculatorTests
             Assert.Equal(1000.0, pbGlobal.gEngine.FedWHTaxableEarn)
             Assert.Equal("Yes", Line.OptLabel.Text)
             Assert.True(pbGlobal.gEarnTypes.GetRow("Calc test tips").FedXWH)
+            ' A read-only earnings file locks the options, also where the state has no employee taxes.
+            Main.StateComboBox.SelectedIndex = 0
+            ReadOnlyFlag.SetValue(pbGlobal.gEarnTypes, True)
+            Dim Locked As Boolean
+            WhenShown(Of EarnOpt)(Sub(Dlg)
+                                      Locked = Not Dlg.ImputedPanel.Enabled AndAlso Not Dlg.FedGroupBox.Enabled
+                                      Dlg.CloseButton.PerformClick()
+                                  End Sub, Sub() Invoke(Main, "OnEarnOptDialogRequested", Line.OptLabel, EventArgs.Empty))
+            Assert.True(Locked)
         Finally
+            ReadOnlyFlag.SetValue(pbGlobal.gEarnTypes, False)
+            Main.StateComboBox.SelectedIndex = State
             pbGlobal.gEarnTypes.Remove("Calc test tips")
             Main.Close()
         End Try
